@@ -165,7 +165,7 @@ Public Class frmLogin
     Private Function verifyLDAP(ByVal username As String, ByVal password As String) As Integer
         Dim result As Boolean = False
         Dim sc As String = "YOUR_SERVICE_CODE"
-        Dim url As String = "http://auth.university.example/verify.php?sc=" & sc
+        Dim url As String = My.Settings.verify_url & "?sc=" & sc
         url = url & "&u=" & Uri.EscapeDataString(username)
         url = url & "&p=" & Uri.EscapeDataString(password)
         Try
@@ -179,10 +179,11 @@ Public Class frmLogin
             reader.ReadLine()
             reader.ReadLine()
             line = reader.ReadLine()
+            reader.Close()
             If line.IndexOf("OK") = 0 Then
-                result = False
-            Else
                 result = True
+            Else
+                result = False
             End If
         Catch ex As Exception
             If username <> "admin" Then

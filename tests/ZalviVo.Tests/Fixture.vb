@@ -1,0 +1,115 @@
+Imports System.IO
+Imports System.Threading
+Imports Oracle.DataAccess.Client
+
+<Assembly: Apartment(ApartmentState.STA)>
+<Assembly: NonParallelizable>
+
+''' <summary>
+''' Starts the sign-in stand-in for the whole run and points the program's settings at it and at the
+''' database stand-in (started by .ci/run or the README's test command).
+''' </summary>
+<SetUpFixture>
+Public Class Fixture
+    Public Const SignInPort As Integer = 18931
+    Public Const Cashier As String = "cashier1"
+    Public Const CashierPassword As String = "secret1"
+    Private Shared signIn As Process
+
+    Public Shared ReadOnly Property Root() As String
+        Get
+            Return Path.GetFullPath(Path.Combine(TestContext.CurrentContext.TestDirectory, "..", "..", "..", ".."))
+        End Get
+    End Property
+
+    <OneTimeSetUp>
+    Public Sub StartSignIn()
+        signIn = Process.Start(New ProcessStartInfo("mono", String.Format("""{0}"" {1} {2}:{3}", Path.Combine(Root, "stubs", "SignIn", "bin", "Debug", "SignIn.exe"), SignInPort, Cashier, CashierPassword)) With {.UseShellExecute = False})
+        Thread.Sleep(1500)
+        ZalviVo.My.Settings.ip = "127.0.0.1"
+        ZalviVo.My.Settings.campus_id = 1
+        ZalviVo.My.Settings.verify_url = "http://127.0.0.1:" & SignInPort & "/verify.php"
+        ZalviVo.My.Forms.frmLogin.LoadDefault()
+        ZalviVo.My.Forms.frmLogin.Dispose()
+    End Sub
+
+    <OneTimeTearDown>
+    Public Sub StopSignIn()
+        If signIn IsNot Nothing AndAlso Not signIn.HasExited Then signIn.Kill()
+    End Sub
+End Class
+
+''' <summary>What every test shares: the dialog answerer, a clean set of forms, the database.</summary>
+Public MustInherit Class TestBase
+    <SetUp>
+    Public Sub BaseSetUp()
+        Dialogs.Reset()
+    End Sub
+
+    <TearDown>
+    Public Sub CloseForms()
+        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+            f.Close()
+            f.Dispose()
+        Next
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>Logs in through frmLogin as the program starts it and returns the main window.</summary>
+    Protected Function Login(user As String, password As String, Optional campus As Integer = 1) As frmMain
+        Dim form As frmLogin = ZalviVo.My.Forms.frmLogin
+        form.Show()
+        form.cmbCampus.SelectedIndex = campus - 1
+        form.txtUsername.Text = user
+        form.txtPassword.Text = password
+        form.btnOK.PerformClick()
+        Application.DoEvents()
+        Return Application.OpenForms.OfType(Of frmMain)().FirstOrDefault()
+    End Function
+
+    Protected Function LoginAdmin() As frmMain
+        Return Login("admin", "admin1234")
+    End Function
+
+    ''' <summary>Makes the campus's only active semester, as the login shows it.</summary>
+    Protected Shared Sub ActiveSemester(name As String, Optional campus As Integer = 1)
+        Exec("UPDATE SEMESTER SET ACTIVE = 0 WHERE CAMPUS_ID = :p0", campus)
+        Exec("INSERT INTO SEMESTER (ID, NAME, YEARCODE, ACTIVE, CAMPUS_ID) VALUES (SEMESTER_ID_SEQ.NEXTVAL, :p0, 2569, 1, :p1)", name, campus)
+    End Sub
+
+    ''' <summary>An account of the campus, as the user accounts form saves it.</summary>
+    Protected Shared Sub Account(user As String, role As Integer, status As Integer, Optional campus As Integer = 1)
+        Exec("DELETE FROM USERNAME WHERE USERNAME = :p0", user)
+        Exec("INSERT INTO USERNAME (ID, USERNAME, PASSWORD, FULLNAME, ROLE_ID, STATUS, ACCOUNT, CAMPUS_ID) VALUES (USER_ID_SEQ.NEXTVAL, :p0, NULL, :p1, :p2, :p3, 1, :p4)", user, "คุณ " & user, role, status, campus)
+    End Sub
+
+    Protected Shared Function Exec(sql As String, ParamArray values() As Object) As Integer
+        Using db As New OracleConnection(config.oradb)
+            db.Open()
+            Dim cmd As New OracleCommand(sql, db)
+            For i = 0 To values.Length - 1
+                cmd.Parameters.Add("p" & i, values(i))
+            Next
+            Return cmd.ExecuteNonQuery()
+        End Using
+    End Function
+
+    Protected Shared Function Rows(sql As String, ParamArray values() As Object) As DataTable
+        Using db As New OracleConnection(config.oradb)
+            db.Open()
+            Dim cmd As New OracleCommand(sql, db)
+            For i = 0 To values.Length - 1
+                cmd.Parameters.Add("p" & i, values(i))
+            Next
+            Dim ds As New DataSet
+            Dim adapter As New OracleDataAdapter(cmd)
+            adapter.Fill(ds)
+            Return ds.Tables(0)
+        End Using
+    End Function
+
+    Protected Shared Function Scalar(sql As String, ParamArray values() As Object) As Object
+        Dim t = Rows(sql, values)
+        Return If(t.Rows.Count = 0, Nothing, t.Rows(0)(0))
+    End Function
+End Class

@@ -308,7 +308,7 @@ Public Class frmInsertStudent
         txtStudentNoEdit.Tag = dgStudent.CurrentRow.Cells(0).Value.ToString
         Me.txtFNAMEEdit.Text = dgStudent.CurrentRow.Cells(2).Value.ToString
         Me.txtLNAMEEdit.Text = dgStudent.CurrentRow.Cells(3).Value.ToString
-        cbOrganizeEdit.SelectedValue = dgStudent.CurrentRow.Cells(7).Value.ToString
+        cbOrganizeEdit.SelectedValue = dgStudent.CurrentRow.Cells(7).Value
         strTitle = dgStudent.CurrentRow.Cells(1).Value.ToString
         If strTitle = "นาย" Then
             cbTitleEdit.SelectedIndex = 0

@@ -196,7 +196,7 @@ Public Class frmItem
         txtAmountEdit.Text = dgItem.CurrentRow.Cells(1).Value.ToString
         ' The row ID is kept in the Tag, and btnEdit and btnDelete use it as the key.
         txtItemEdit.Tag = dgItem.CurrentRow.Cells(2).Value.ToString
-        cbCategoryEdit.SelectedValue = dgItem.CurrentRow.Cells(3).Value.ToString
+        cbCategoryEdit.SelectedValue = dgItem.CurrentRow.Cells(3).Value
         ' MASTER becomes the combo index, so a stored value outside 0 and 1 cannot be shown here.
         cbMasterEdit.SelectedIndex = dgItem.CurrentRow.Cells(4).Value.ToString
     End Sub

@@ -156,8 +156,8 @@ Public Class frmItemTemplate
     Private Sub frmItemTemplate_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Form_Load_Finish = False
         LoadData()
-        LoadItem()
         LoadItemTemplate()
+        LoadItem()
         Form_Load_Finish = True
     End Sub
 

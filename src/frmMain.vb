@@ -17,6 +17,11 @@ Public Class frmMain
 
     Private Sub frmMain_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.txtAuthor.Text = config.Author
+        ' Mono sizes tool strip text boxes to their text (an empty box gets no width), so each keeps
+        ' its designed width as a minimum.
+        Me.txtBookNo.Control.MinimumSize = New Size(100, 0)
+        Me.txtRefNo.Control.MinimumSize = New Size(100, 0)
+        Me.txtAuthor.Control.MinimumSize = New Size(200, 0)
 
         ' Only campus ids 1 to 5 add a campus name; any other value leaves the base title
         ' unchanged.

@@ -27,6 +27,7 @@ Public Class MainWindowTests
     Public Sub SaveButtonPutsBookReceiptAndCashierIntoConfig()
         ActiveSemester("1")
         Dim main = LoginAdmin()
+        Assert.AreEqual({100, 100}, {main.txtBookNo.Width, main.txtRefNo.Width}, "boxes a cashier can type into")
         main.txtBookNo.Text = "MW007"
         main.txtRefNo.Text = "0042"
         main.txtAuthor.Text = " คุณ MW "

@@ -12,4 +12,4 @@ mono stubs/SignIn/bin/Debug/SignIn.exe "$port" ${SIGNIN_USERS:-cashier1:secret1}
 signin=$!
 trap 'kill $signin' EXIT
 sed -i "s#<value>http[^<]*verify.php</value>#<value>http://127.0.0.1:$port/verify.php</value>#" src/bin/Debug/ZalviVo.exe.config
-MONO_IOMAP=all mono src/bin/Debug/ZalviVo.exe
+FONTCONFIG_FILE=$PWD/stubs/fonts.conf MONO_IOMAP=all mono src/bin/Debug/ZalviVo.exe

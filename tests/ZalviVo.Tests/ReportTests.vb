@@ -208,6 +208,9 @@ Public Class ReportTests
             {main.คนหาใบเสรจToolStripMenuItem, GetType(frmInvoiceSearch)}, {main.AboutToolStripMenuItem1, GetType(frmSplashScreen)},
             {main.exitMenu, Nothing}, {main.tslblSemester, GetType(frmSemesterTemp)}, {main.ToolStripButton2, GetType(frmChangePassword)}}
         CollectionAssert.IsSubsetOf(Leaves(main.MenuStrip.Items), forms.Keys)
+        ' frmInsertStudent opens only on a campus that has a major.
+        Exec("DELETE FROM ORGANIZE WHERE ID = 7501")
+        Exec("INSERT INTO ORGANIZE (ID, PARENT_ID, CAMPUS_ID, NAME, ORG_TYPE) VALUES (7501, 1, 1, 'สาขาวิชาเมนู', 11)")
         For Each entry In forms
             If entry.Key Is main.exitMenu Then Continue For
             entry.Key.PerformClick()
@@ -223,6 +226,7 @@ Public Class ReportTests
         Assert.IsEmpty(Dialogs.Texts)
         main.exitMenu.PerformClick()
         Assert.IsTrue(main.IsDisposed)
+        Exec("DELETE FROM ORGANIZE WHERE ID = 7501")
     End Sub
 
     ' ---- helpers ----

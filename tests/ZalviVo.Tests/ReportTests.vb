@@ -12,7 +12,7 @@ Public Class ReportTests
     Private Shared ReadOnly March31 As New Date(2026, 3, 31)
 
     <SetUp>
-    Public Sub LogIn()
+    Public Sub LogInAsAdmin()
         ActiveSemester("1")
         main = LoginAdmin()
     End Sub

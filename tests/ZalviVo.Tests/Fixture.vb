@@ -83,6 +83,22 @@ Public MustInherit Class TestBase
         Exec("INSERT INTO USERNAME (ID, USERNAME, PASSWORD, FULLNAME, ROLE_ID, STATUS, ACCOUNT, CAMPUS_ID) VALUES (USER_ID_SEQ.NEXTVAL, :p0, NULL, :p1, :p2, :p3, 1, :p4)", user, "คุณ " & user, role, status, campus)
     End Sub
 
+    Protected Shared Function NewCategory(name As String, Optional campus As Integer = 1) As Integer
+        Exec("INSERT INTO CATEGORY (ID, CAMPUS_ID, NAME) VALUES (CATEGORY_ID_SEQ.NEXTVAL, :p0, :p1)", campus, name)
+        Return CInt(Scalar("SELECT ID FROM CATEGORY WHERE NAME = :p0", name))
+    End Function
+
+    Protected Shared Function NewItem(category As Integer, name As String, Optional master As Integer = 0) As Integer
+        Exec("INSERT INTO ITEM (ID, CATEGORY_ID, NAME, DEFAULT_AMOUNT, MASTER) VALUES (ITEM_ID_SEQ.NEXTVAL, :p0, :p1, 100, :p2)", category, name, master)
+        Return CInt(Scalar("SELECT ID FROM ITEM WHERE NAME = :p0", name))
+    End Function
+
+    ''' <summary>Clicks a grid cell as a user does: makes it current and raises CellClick.</summary>
+    Protected Shared Sub ClickCell(grid As DataGridView, row As Integer, col As Integer)
+        grid.CurrentCell = grid.Rows(row).Cells(col)
+        GetType(DataGridView).GetMethod("OnCellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(grid, {New DataGridViewCellEventArgs(col, row)})
+    End Sub
+
     Protected Shared Function Exec(sql As String, ParamArray values() As Object) As Integer
         Using db As New OracleConnection(config.oradb)
             db.Open()

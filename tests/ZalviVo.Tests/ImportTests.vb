@@ -162,8 +162,7 @@ Public Class ImportTests
         form.txtKeyword.Text = keyword
         form.btnSearch.PerformClick()
         Assert.AreEqual(1, form.dgStudent.Rows.Count)
-        form.dgStudent.CurrentCell = form.dgStudent.Rows(0).Cells(0)
-        GetType(DataGridView).GetMethod("OnCellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(form.dgStudent, {New DataGridViewCellEventArgs(0, 0)})
+        ClickCell(form.dgStudent, 0, 0)
     End Sub
 
     <Test>

@@ -296,12 +296,6 @@ Public MustInherit Class PaymentTestBase
         grid.EndEdit()
     End Sub
 
-    ''' <summary>Clicks a grid cell: makes it current and raises CellClick.</summary>
-    Protected Shared Sub ClickCell(grid As DataGridView, row As Integer, col As Integer)
-        grid.CurrentCell = grid.Rows(row).Cells(col)
-        GetType(DataGridView).GetMethod("OnCellClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(grid, {New DataGridViewCellEventArgs(col, row)})
-    End Sub
-
     ''' <summary>A receipt's item amounts in the template's order.</summary>
     Protected Shared Function Amounts(receiptId As Object) As Decimal()
         Return Rows("SELECT R.AMOUNT FROM ITEM_TEMPLATE_RECEIPT R, ITEM_TEMPLATE IT WHERE R.ITEM_TEMPLATE_ITEM_ID = IT.ITEM_ID AND R.ITEM_TEMPLATE_TEMPLATE_ID = IT.TEMPLATE_ID AND R.RECEIPT_ID = :p0 ORDER BY IT.DISP", receiptId).Rows.Cast(Of DataRow).Select(Function(r) CDec(r(0))).ToArray()

@@ -43,8 +43,8 @@ Public Class ReportTests
     <Test>
     Public Sub ByCategoryPassesTheTickedCategories()
         Dim tag = Unique()
-        Dim a = Category(tag & "a"), b = Category(tag & "b")
-        Category(tag & "c")
+        Dim a = NewCategory(tag & "a"), b = NewCategory(tag & "b")
+        NewCategory(tag & "c")
         Dim f = Opened(Of frmByCategory_rpt)(main.reportingMenu_2)
         Tick(f.cbCategory, a, b)
         Dim p = RunReport(f.dtStartDate, f.dtEndDate, f.btnOK, f.CrystalReportViewer1, "rptByCategory.rpt")
@@ -54,8 +54,8 @@ Public Class ReportTests
     <Test>
     Public Sub ByCategoryStudentPassesTheTickedCategories()
         Dim tag = Unique()
-        Dim a = Category(tag & "a"), b = Category(tag & "b")
-        Category(tag & "c")
+        Dim a = NewCategory(tag & "a"), b = NewCategory(tag & "b")
+        NewCategory(tag & "c")
         Dim f = Opened(Of frmByCategoryStudent_rpt)(main.รายงานรายไดจากนกศกษาจำแนกตามประเภทรายไดToolStripMenuItem)
         Tick(f.cbCategory, b, a)
         Dim p = RunReport(f.dtStartDate, f.dtEndDate, f.btnOK, f.CrystalReportViewer1, "rptByCategoryStudent.rpt")
@@ -65,9 +65,9 @@ Public Class ReportTests
     <Test>
     Public Sub ByItemPassesTheTickedItems()
         Dim tag = Unique()
-        Dim cat = Category(tag)
-        Dim a = Item(cat, tag & "a"), b = Item(cat, tag & "b")
-        Item(cat, tag & "c")
+        Dim cat = NewCategory(tag)
+        Dim a = NewItem(cat, tag & "a"), b = NewItem(cat, tag & "b")
+        NewItem(cat, tag & "c")
         Dim f = Opened(Of frmByItem_rpt)(main.reportingMenu_1)
         Tick(f.cbItem, a, b)
         Dim p = RunReport(f.dtStartDate, f.dtEndDate, f.btnOK, f.CrystalReportViewer1, "rptByItem.rpt")
@@ -77,9 +77,9 @@ Public Class ReportTests
     <Test>
     Public Sub ByCategoryItemPassesTheCategoryAndItsTickedItems()
         Dim tag = Unique()
-        Dim cat = Category(tag)
-        Dim a = Item(cat, tag & "a"), b = Item(cat, tag & "b")
-        Item(cat, tag & "c")
+        Dim cat = NewCategory(tag)
+        Dim a = NewItem(cat, tag & "a"), b = NewItem(cat, tag & "b")
+        NewItem(cat, tag & "c")
         Dim f = Opened(Of frmByCategoryItem_rpt)(main.สรปการรบชำระเงนแยกตามประเภทคาใชจายบญชยอยToolStripMenuItem)
         f.cbCategory.SelectedIndex = IndexOf(f.cbCategory.Items, cat)
         Tick(f.cbItem, a, b)
@@ -91,9 +91,9 @@ Public Class ReportTests
     <Test>
     Public Sub ByItemStudentPassesTheChosenItem()
         Dim tag = Unique()
-        Dim cat = Category(tag)
-        Item(cat, tag & "a")
-        Dim b = Item(cat, tag & "b")
+        Dim cat = NewCategory(tag)
+        NewItem(cat, tag & "a")
+        Dim b = NewItem(cat, tag & "b")
         Dim f = Opened(Of frmByItemStudent_rpt)(main.รายงานสรปการรบชำระเงนของนกศกษาแยกตามรายการรายรบToolStripMenuItem)
         f.cbItem.SelectedIndex = IndexOf(f.cbItem.Items, b)
         Dim p = RunReport(f.dtStartDate, f.dtEndDate, f.btnOK, f.CrystalReportViewer1, "rptByItemStudent.rpt")
@@ -127,8 +127,8 @@ Public Class ReportTests
     <Test>
     Public Sub NothingTickedShowsNoReport()
         Dim tag = Unique()
-        Dim cat = Category(tag)
-        Item(cat, tag)
+        Dim cat = NewCategory(tag)
+        NewItem(cat, tag)
         For Each menu In {main.reportingMenu_1, main.reportingMenu_2, main.รายงานรายไดจากนกศกษาจำแนกตามประเภทรายไดToolStripMenuItem,
                           main.สรปการรบชำระเงนแยกตามประเภทคาใชจายบญชยอยToolStripMenuItem}
             Dim f = Opened(menu)
@@ -233,18 +233,6 @@ Public Class ReportTests
 
     Private Shared Function Unique() As String
         Return "R" & DateTime.Now.Ticks.ToString().Substring(8)
-    End Function
-
-    Private Shared Function Category(name As String) As Integer
-        Dim id = CInt(Scalar("SELECT CATEGORY_ID_SEQ.NEXTVAL FROM DUAL"))
-        Exec("INSERT INTO CATEGORY (ID, CAMPUS_ID, NAME) VALUES (:p0, 1, :p1)", id, name)
-        Return id
-    End Function
-
-    Private Shared Function Item(categoryId As Integer, name As String) As Integer
-        Dim id = CInt(Scalar("SELECT ITEM_ID_SEQ.NEXTVAL FROM DUAL"))
-        Exec("INSERT INTO ITEM (ID, CATEGORY_ID, NAME, DEFAULT_AMOUNT, MASTER) VALUES (:p0, :p1, :p2, 100, 0)", id, categoryId, name)
-        Return id
     End Function
 
     ''' <summary>Clicks the menu item and returns the form it opened inside the main window.</summary>

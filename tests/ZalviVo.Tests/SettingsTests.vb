@@ -26,8 +26,7 @@ Public Class SettingsTests
     ''' <summary>Makes the row whose cell in column holds text current and clicks it, as a user does.</summary>
     Private Shared Sub ClickRow(grid As DataGridView, column As Integer, text As String)
         Dim row = grid.Rows.Cast(Of DataGridViewRow)().First(Function(r) Convert.ToString(r.Cells(column).Value) = text)
-        grid.CurrentCell = row.Cells(0)
-        GetType(DataGridView).GetMethod("OnCellClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(grid, {New DataGridViewCellEventArgs(0, row.Index)})
+        ClickCell(grid, row.Index, 0)
     End Sub
 
     Private Shared Function Column(grid As DataGridView, index As Integer) As String()
@@ -38,16 +37,6 @@ Public Class SettingsTests
         combo.SelectedIndex = combo.FindStringExact(text)
         Assert.AreNotEqual(-1, combo.SelectedIndex, text)
     End Sub
-
-    Private Shared Function NewCategory(name As String, Optional campus As Integer = 1) As Integer
-        Exec("INSERT INTO CATEGORY (ID, CAMPUS_ID, NAME) VALUES (CATEGORY_ID_SEQ.NEXTVAL, :p0, :p1)", campus, name)
-        Return CInt(Scalar("SELECT ID FROM CATEGORY WHERE NAME = :p0", name))
-    End Function
-
-    Private Shared Function NewItem(category As Integer, name As String, Optional master As Integer = 0) As Integer
-        Exec("INSERT INTO ITEM (ID, CATEGORY_ID, NAME, DEFAULT_AMOUNT, MASTER) VALUES (ITEM_ID_SEQ.NEXTVAL, :p0, :p1, 100, :p2)", category, name, master)
-        Return CInt(Scalar("SELECT ID FROM ITEM WHERE NAME = :p0", name))
-    End Function
 
     Private Shared Function NewTemplate(name As String, Optional campus As Integer = 1) As Integer
         Exec("INSERT INTO TEMPLATE (ID, NAME, STATUS, MASTER, CAMPUS_ID) VALUES (TEMPLATE_ID_SEQ.NEXTVAL, :p0, 1, 0, :p1)", name, campus)

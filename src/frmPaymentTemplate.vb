@@ -55,10 +55,10 @@ Public Class frmPaymentTemplate
 
     Private Sub frmPaymentTemplate_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         LoadData()
-        ' A nonzero id means a template was picked earlier, so it is selected again. Zero means
-        ' none was picked.
+        ' A nonzero id means a template was picked earlier, so it is selected again, as a Decimal
+        ' like the bound ID column (Mono matches no Integer there). Zero means none was picked.
         If config.TEMPLATE_ID <> 0 Then
-            cbTemplate.SelectedValue = config.TEMPLATE_ID
+            cbTemplate.SelectedValue = CDec(config.TEMPLATE_ID)
         End If
     End Sub
 End Class

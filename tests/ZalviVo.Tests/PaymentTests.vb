@@ -26,6 +26,12 @@ Public Class PaymentTests
         StringAssert.Contains("Report: rptInvoice.rpt", printed.ToString())
         StringAssert.Contains("ReceiptID = " & receipt(0).ToString(), printed.ToString())
         Assert.IsFalse(Application.OpenForms.OfType(Of frmInvoice_rpt)().Any())
+
+        ' The next payment in the same run: the reopened form shows the template paid last.
+        Dim again = ToTemplatePayment(main, 0, key & "B")
+        Assert.AreEqual("400", again.lblTotal.Text)
+        again.btnSaveAndPrint.PerformClick()
+        Assert.AreEqual(CDec(tid), Scalar("SELECT TEMPLATE_ID FROM RECEIPT WHERE BOOKNO = :p0 AND REFNO = 102", key))
     End Sub
 
     <Test>
@@ -261,10 +267,10 @@ Public MustInherit Class PaymentTestBase
         Return main
     End Function
 
-    ''' <summary>Template payment menu, the template, an outside payer "ชื่อ" &amp; key: the amounts form.</summary>
+    ''' <summary>Template payment menu, the template (0: the one the form shows), an outside payer "ชื่อ" &amp; key: the amounts form.</summary>
     Protected Shared Function ToTemplatePayment(main As frmMain, tid As Integer, key As String) As frmPaymentTemplate_2
         main.paymentMenu_4.PerformClick()
-        ZalviVo.My.Forms.frmPaymentTemplate.cbTemplate.SelectedValue = CDec(tid)
+        If tid <> 0 Then ZalviVo.My.Forms.frmPaymentTemplate.cbTemplate.SelectedValue = CDec(tid)
         ZalviVo.My.Forms.frmPaymentTemplate.btnNext.PerformClick()
         Dim payer = ZalviVo.My.Forms.frmPaymentTemplate_1
         payer.chkInDB.Checked = True

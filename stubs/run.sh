@@ -11,5 +11,5 @@ bash stubs/start-db.sh
 mono stubs/SignIn/bin/Debug/SignIn.exe "$port" ${SIGNIN_USERS:-cashier1:secret1} &
 signin=$!
 trap 'kill $signin' EXIT
-sed -i "s#<value>http[^<]*verify.php</value>#<value>http://127.0.0.1:$port/verify.php</value>#" src/bin/Debug/ZalviVo.exe.config
+bash stubs/signin-url.sh src/bin/Debug/ZalviVo.exe.config "$port"
 FONTCONFIG_FILE=$PWD/stubs/fonts.conf MONO_IOMAP=all mono src/bin/Debug/ZalviVo.exe

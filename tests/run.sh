@@ -5,11 +5,11 @@ set -uo pipefail
 cd "$(dirname "$0")/.."
 dotnet build stubs/SignIn -nologo -v q || exit 1
 dotnet build tests/ZalviVo.Tests -nologo -v q || exit 1
+bash stubs/signin-url.sh tests/ZalviVo.Tests/bin/Debug/ZalviVo.Tests.exe.config 18931 || exit 1
 bash stubs/start-db.sh --fresh || exit 1
-runner=$(ls -d ~/.nuget/packages/nunit.consolerunner/3.16.3/tools/nunit3-console.exe)
+rm -rf "${XDG_DATA_HOME:-$HOME/.local/share}/ZalviVo.Tests"  # the settings the tests saved, like the database, start fresh
 out=tests/ZalviVo.Tests/bin/Debug
-MONO_IOMAP=all xvfb-run -a -s "-screen 0 1280x1024x24" mono "$runner" --inprocess --noheader \
-  --result="$out/TestResult.xml" "$out/ZalviVo.Tests.dll" "$@"
+MONO_IOMAP=all xvfb-run -a -s "-screen 0 1280x1024x24" mono "$out/ZalviVo.Tests.exe" "$out/TestResult.xml" "$@"
 status=$?
 python3 - "$out/TestResult.xml" <<'PY'
 import sys, xml.etree.ElementTree as ET

@@ -1,7 +1,7 @@
 Namespace My
 
-    ' The user's settings: the database server and campus that the login screen shows and saves,
-    ' and the address of the university's sign-in service.
+    ' The user's settings: the database server and campus that the login screen shows and saves;
+    ' the application's setting: the address of the university's sign-in service.
     Partial Friend NotInheritable Class MySettings
         Inherits Global.System.Configuration.ApplicationSettingsBase
 
@@ -35,16 +35,22 @@ Namespace My
             End Set
         End Property
 
-        <Global.System.Configuration.UserScopedSettingAttribute(), _
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(), _
          Global.System.Configuration.DefaultSettingValueAttribute("http://auth.university.example/verify.php")> _
-        Public Property verify_url() As String
+        Public ReadOnly Property verify_url() As String
             Get
                 Return CType(Me("verify_url"), String)
             End Get
-            Set(ByVal value As String)
-                Me("verify_url") = value
-            End Set
         End Property
+
+        ' Mono writes a setting that still holds its default as an empty value, so each value is
+        ' set again before the save.
+        Public Overrides Sub Save()
+            For Each value As Global.System.Configuration.SettingsPropertyValue In PropertyValues
+                value.PropertyValue = value.PropertyValue
+            Next
+            MyBase.Save()
+        End Sub
     End Class
 
     <Global.Microsoft.VisualBasic.HideModuleNameAttribute()> _

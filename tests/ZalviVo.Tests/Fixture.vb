@@ -6,12 +6,12 @@ Imports Oracle.DataAccess.Client
 <Assembly: NonParallelizable>
 
 ''' <summary>
-''' Starts the sign-in stand-in for the whole run and points the program's settings at it and at the
-''' database stand-in (started by .ci/run or the README's test command).
+''' Starts the sign-in stand-in for the whole run on the port that the program's .config names
+''' (tests/run.sh points it there as the start command does) and loads the program's settings; the
+''' database stand-in is started by .ci/run or the README's test command.
 ''' </summary>
 <SetUpFixture>
 Public Class Fixture
-    Public Const SignInPort As Integer = 18931
     Public Const Cashier As String = "cashier1"
     Public Const CashierPassword As String = "secret1"
     Private Shared signIn As Process
@@ -24,11 +24,10 @@ Public Class Fixture
 
     <OneTimeSetUp>
     Public Sub StartSignIn()
-        signIn = Process.Start(New ProcessStartInfo("mono", String.Format("""{0}"" {1} {2}:{3}", Path.Combine(Root, "stubs", "SignIn", "bin", "Debug", "SignIn.exe"), SignInPort, Cashier, CashierPassword)) With {.UseShellExecute = False})
+        signIn = Process.Start(New ProcessStartInfo("mono", String.Format("""{0}"" {1} {2}:{3}", Path.Combine(Root, "stubs", "SignIn", "bin", "Debug", "SignIn.exe"), New Uri(ZalviVo.My.Settings.verify_url).Port, Cashier, CashierPassword)) With {.UseShellExecute = False})
         Thread.Sleep(1500)
-        ZalviVo.My.Settings.ip = "127.0.0.1"
-        ZalviVo.My.Settings.campus_id = 1
-        ZalviVo.My.Settings.verify_url = "http://127.0.0.1:" & SignInPort & "/verify.php"
+        ' My.Application.Info describes the entry assembly: ZalviVo.exe when the program runs.
+        GetType(ApplicationServices.ApplicationBase).GetField("m_AssemblyInfo", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(ZalviVo.My.Application, New ApplicationServices.AssemblyInfo(GetType(frmMain).Assembly))
         ZalviVo.My.Forms.frmLogin.LoadDefault()
         ZalviVo.My.Forms.frmLogin.Dispose()
     End Sub

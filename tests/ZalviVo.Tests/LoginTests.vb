@@ -56,13 +56,29 @@ Public Class LoginTests
     End Sub
 
     <Test>
+    Public Sub LoginFormKeepsIpAndCampusForTheNextStart()
+        Dim form As frmLogin = ZalviVo.My.Forms.frmLogin
+        form.Show()
+        form.cmbCampus.SelectedIndex = 1
+        form.btnCancel.PerformClick()
+        Try
+            Dim nextStart As New ZalviVo.My.MySettings()
+            Assert.AreEqual({"127.0.0.1", 2}, {nextStart.ip, nextStart.campus_id})
+        Finally
+            ZalviVo.My.Settings.campus_id = 1
+            ZalviVo.My.Settings.Save()
+        End Try
+    End Sub
+
+    <Test>
     Public Sub AdminLogsInWhileSignInServiceIsDown()
         ActiveSemester("1")
-        ZalviVo.My.Settings.verify_url = "http://127.0.0.1:1/verify.php"
+        Dim url = ZalviVo.My.Settings.verify_url
+        ZalviVo.My.Settings("verify_url") = "http://127.0.0.1:1/verify.php"
         Try
             Assert.IsNotNull(LoginAdmin())
         Finally
-            ZalviVo.My.Settings.verify_url = "http://127.0.0.1:" & Fixture.SignInPort & "/verify.php"
+            ZalviVo.My.Settings("verify_url") = url
         End Try
     End Sub
 End Class

@@ -123,8 +123,10 @@ Public Class frmInvoiceSearch
             da.Fill(ds)
 
             With Me.dgReceipt
-                .DataSource = ds.Tables(0)
+                ' Full rows before the data, so the first row stands selected: Mono raises CellClick
+                ' before it selects the clicked row.
                 .SelectionMode = DataGridViewSelectionMode.FullRowSelect
+                .DataSource = ds.Tables(0)
                 .Columns(0).HeaderText = "คำนำหน้า"
                 .Columns(1).HeaderText = "ชื่อ"
                 .Columns(2).HeaderText = "นามสกุล"

@@ -92,10 +92,13 @@ Public MustInherit Class TestBase
         Return CInt(Scalar("SELECT ID FROM ITEM WHERE NAME = :p0", name))
     End Function
 
-    ''' <summary>Clicks a grid cell as a user does: makes it current and raises CellClick.</summary>
+    ''' <summary>Clicks a grid cell as a user does: the left button goes down and up on the cell.</summary>
     Protected Shared Sub ClickCell(grid As DataGridView, row As Integer, col As Integer)
-        grid.CurrentCell = grid.Rows(row).Cells(col)
-        GetType(DataGridView).GetMethod("OnCellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(grid, {New DataGridViewCellEventArgs(col, row)})
+        Dim cell = grid.GetCellDisplayRectangle(col, row, True)
+        Dim click As New MouseEventArgs(MouseButtons.Left, 1, cell.X + cell.Width \ 2, cell.Y + cell.Height \ 2, 0)
+        For Each name In {"OnMouseDown", "OnMouseUp"}
+            GetType(DataGridView).GetMethod(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(grid, {click})
+        Next
     End Sub
 
     Protected Shared Function Exec(sql As String, ParamArray values() As Object) As Integer

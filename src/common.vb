@@ -3,9 +3,9 @@ Imports Oracle.DataAccess.Client
 Imports Microsoft.Win32
 Module common
     ''' <summary>
-    ''' Returns True only when an active RECEIPT row already has this book number and reference
-    ''' number. Returns False when no row matches, and also when the query fails, because the error
-    ''' is shown and not rethrown.
+    ''' Returns True when an active RECEIPT row already has this book number and reference number,
+    ''' and also when the query fails (the error is shown), so the caller asks before going on.
+    ''' Returns False when no row matches.
     ''' </summary>
     Function CheckDuplicateBooknoRefno(ByVal BookNo As String, ByVal RefNo As Integer) As Boolean
         Dim DB As New OracleConnection(config.oradb)
@@ -37,6 +37,7 @@ Module common
             End If
         Catch ex As Exception
             MessageBox.Show(ex.Message.ToString)
+            check = True
         Finally
             DB.Dispose()
         End Try

@@ -11,6 +11,8 @@ Public Class frmByAuthor_rpt
             rpt.DataSourceConnections.Item(0).SetLogon(config.UserID, config.Password)
             rpt.SetParameterValue("SelectDate", SelectDate)
             rpt.SetParameterValue("CAMPUS_ID", config.campus_id)
+            ' The report shown before this one is released.
+            If CrystalReportViewer1.ReportSource IsNot Nothing Then CrystalReportViewer1.ReportSource.Dispose()
             CrystalReportViewer1.ReportSource = rpt
             CrystalReportViewer1.Refresh()
         Catch ex As Exception

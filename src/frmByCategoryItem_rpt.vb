@@ -79,6 +79,8 @@ Public Class frmByCategoryItem_rpt
             rpt.SetParameterValue("ITEM_ID", ITEM_ID)
             rpt.SetParameterValue("CATEGORY_ID", CATEGORY_ID)
 
+            ' The report shown before this one is released.
+            If CrystalReportViewer1.ReportSource IsNot Nothing Then CrystalReportViewer1.ReportSource.Dispose()
             CrystalReportViewer1.ReportSource = rpt
             CrystalReportViewer1.Refresh()
         Catch ex As Exception
@@ -146,5 +148,7 @@ Public Class frmByCategoryItem_rpt
         ' the flag stops that from loading items early, and the Load handler loads them itself.
         If cbCategory.SelectedIndex = -1 Or Form_Load_Finish <> True Then Return
         LoadDataItem()
+        ' The new category's items are checked or not as chkSelect stands.
+        chkSelect_CheckedChanged(chkSelect, EventArgs.Empty)
     End Sub
 End Class

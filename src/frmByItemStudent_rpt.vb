@@ -53,6 +53,8 @@ Public Class frmByItemStudent_rpt
             obj.SetParameterValue("EndDate", EndDate)
             obj.SetParameterValue("CAMPUS_ID", config.campus_id)
             obj.SetParameterValue("ITEM_ID", item_id)
+            ' The report shown before this one is released.
+            If CrystalReportViewer1.ReportSource IsNot Nothing Then CrystalReportViewer1.ReportSource.Dispose()
             CrystalReportViewer1.ReportSource = obj
             CrystalReportViewer1.Refresh()
         Catch ex As Exception

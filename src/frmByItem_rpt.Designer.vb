@@ -51,7 +51,7 @@ Partial Class frmByItem_rpt
         'dtEndDate
         '
         Me.dtEndDate.Location = New System.Drawing.Point(377, 12)
-        Me.dtEndDate.MaxDate = New Date(2027, 12, 31, 0, 0, 0, 0)
+        Me.dtEndDate.MaxDate = System.Windows.Forms.DateTimePicker.MaximumDateTime
         Me.dtEndDate.MinDate = New Date(2010, 1, 1, 0, 0, 0, 0)
         Me.dtEndDate.Name = "dtEndDate"
         Me.dtEndDate.Size = New System.Drawing.Size(150, 20)
@@ -79,7 +79,7 @@ Partial Class frmByItem_rpt
         'dtStartDate
         '
         Me.dtStartDate.Location = New System.Drawing.Point(196, 12)
-        Me.dtStartDate.MaxDate = New Date(2027, 12, 31, 0, 0, 0, 0)
+        Me.dtStartDate.MaxDate = System.Windows.Forms.DateTimePicker.MaximumDateTime
         Me.dtStartDate.MinDate = New Date(2010, 1, 1, 0, 0, 0, 0)
         Me.dtStartDate.Name = "dtStartDate"
         Me.dtStartDate.Size = New System.Drawing.Size(150, 20)

@@ -39,6 +39,8 @@ Public Class frmByItem_rpt
             r.SetParameterValue("EndDate", Me.EndDate)
             r.SetParameterValue("CAMPUS_ID", config.campus_id)
             r.SetParameterValue("ITEM_ID", Me.ITEM_ID)
+            ' The report shown before this one is released.
+            If Me.CrystalReportViewer1.ReportSource IsNot Nothing Then Me.CrystalReportViewer1.ReportSource.Dispose()
             Me.CrystalReportViewer1.ReportSource = r
             Me.CrystalReportViewer1.Refresh()
         Catch ex As Exception

@@ -44,7 +44,7 @@ Partial Class frmByTemplate_rpt
         'dtSelectDate
         '
         Me.dtSelectDate.Location = New System.Drawing.Point(309, 12)
-        Me.dtSelectDate.MaxDate = New Date(2027, 12, 31, 0, 0, 0, 0)
+        Me.dtSelectDate.MaxDate = System.Windows.Forms.DateTimePicker.MaximumDateTime
         Me.dtSelectDate.MinDate = New Date(2010, 1, 1, 0, 0, 0, 0)
         Me.dtSelectDate.Name = "dtSelectDate"
         Me.dtSelectDate.Size = New System.Drawing.Size(200, 20)

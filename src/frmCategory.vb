@@ -102,7 +102,8 @@ Public Class frmCategory
     End Sub
 
     Private Sub lvCategory_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lvCategory.SelectedIndexChanged
-        Can_Edit = True
+        ' Clicking off the rows leaves none selected, and then nothing to edit or delete.
+        Can_Edit = lvCategory.SelectedItems.Count > 0
         Dim ID As Integer
         Dim Str As String = ""
         Dim Item As ListViewItem

@@ -3,14 +3,15 @@ Imports Oracle.DataAccess.Client
 Imports Oracle.DataAccess.Types
 Public Class frmInsertStudent
     Dim Can_Edit As Boolean = False
+    ' The hidden ID of the row last clicked, which btnEdit and btnDelete act on.
+    Dim Edit_ID As Object
     
     ''' <summary>
-    ''' Fills two separate tables from one query so each combo box gets its own DataTable. Binding
-    ''' both to one table would make them share a CurrencyManager, so picking a section in one box
-    ''' would move the other. Both boxes are rebound on every call, so a level change in either
-    ''' group resets both section lists.
+    ''' Fills the section list of one group (cbSection or cbSectionEdit) for LEVEL_ID. Each call
+    ''' binds a new DataTable, so the two boxes never share a CurrencyManager, and a level change
+    ''' in one group leaves the other group's sections as they are.
     ''' </summary>
-    Private Sub LoadDataSection(ByVal LEVEL_ID As Integer)
+    Private Sub LoadDataSection(ByVal LEVEL_ID As Integer, ByVal cbTarget As ComboBox)
         Dim Con As New OracleConnection(config.oradb)
 
         Try
@@ -23,17 +24,10 @@ Public Class frmInsertStudent
             Cmd.CommandType = CommandType.Text
             Dim Da As New OracleDataAdapter(Cmd)
             Dim Ds As New DataSet
-            Da.Fill(Ds, "SECTION_NEW")
-            Da.Fill(Ds, "SECTION_EDIT")
+            Da.Fill(Ds, "SECTION")
 
-            With cbSection
-                .DataSource = Ds.Tables("SECTION_NEW")
-                .DisplayMember = "NAME"
-                .ValueMember = "SECTION_ID"
-            End With
-
-            With cbSectionEdit
-                .DataSource = Ds.Tables("SECTION_EDIT")
+            With cbTarget
+                .DataSource = Ds.Tables("SECTION")
                 .DisplayMember = "NAME"
                 .ValueMember = "SECTION_ID"
             End With
@@ -113,8 +107,8 @@ Public Class frmInsertStudent
             Cmd.CommandType = CommandType.Text
             Dim Da As New OracleDataAdapter(Cmd)
             Dim Ds As New DataSet
-            ' Two tables for the same reason as in LoadDataSection: each combo box needs its own
-            ' currency.
+            ' Two tables, so each combo box has its own currency: boxes bound to one table would
+            ' move together.
             Da.Fill(Ds, "ORGANIZE_NEW")
             Da.Fill(Ds, "ORGANIZE_EDIT")
 
@@ -219,7 +213,7 @@ Public Class frmInsertStudent
         cbLevel.Items.Add("ปริญญาตรี")
         cbLevel.Items.Add("ปริญญาโท")
         ' Setting the index raises SelectedIndexChanged, which loads sections for LEVEL_ID 7 into
-        ' both section boxes. The same happens again for cbLevelEdit below.
+        ' cbSection. The same happens for cbLevelEdit and cbSectionEdit below.
         cbLevel.SelectedIndex = 1
         cbTitleEdit.Items.Add("นาย")
         cbTitleEdit.Items.Add("นาง")
@@ -301,6 +295,7 @@ Public Class frmInsertStudent
             Exit Sub
         End If
         Can_Edit = True
+        Edit_ID = dgStudent.CurrentRow.Cells(5).Value
         Dim strTitle As String
         Me.txtStudentNoEdit.Text = dgStudent.CurrentRow.Cells(0).Value.ToString
         ' Tag keeps the student number as loaded, so btnEdit checks for duplicates only when the
@@ -332,7 +327,7 @@ Public Class frmInsertStudent
 
         ' Reloads sections for the row's own level before the section is selected. The section
         ' value must be set after this, because the reload replaces the list and its selection.
-        LoadDataSection(CInt(dgStudent.CurrentRow.Cells(6).Value))
+        LoadDataSection(CInt(dgStudent.CurrentRow.Cells(6).Value), cbSectionEdit)
 
         cbSectionEdit.SelectedValue = dgStudent.CurrentRow.Cells(8).Value
 
@@ -375,9 +370,9 @@ Public Class frmInsertStudent
             strSql += " ,LEVEL_ID = " & intLevel
             strSql += " ,SECTION_ID = " & cbSectionEdit.SelectedValue
 
-            ' Targets the row by the hidden ID column, not by student number, so the student
+            ' Targets the clicked row by its hidden ID, not by student number, so the student
             ' number itself can be edited.
-            strSql += " WHERE ID = " & dgStudent.CurrentRow.Cells(5).Value
+            strSql += " WHERE ID = " & Edit_ID
             With Cmd
                 .CommandType = CommandType.Text
                 .Connection = Con
@@ -409,8 +404,8 @@ Public Class frmInsertStudent
             Dim Cmd As New OracleCommand
 
             strSql = "DELETE FROM CUSTOMER "
-            ' Deletes by the hidden ID of the current grid row.
-            strSql += " WHERE ID = " & dgStudent.CurrentRow.Cells(5).Value
+            ' Deletes by the hidden ID of the clicked grid row.
+            strSql += " WHERE ID = " & Edit_ID
             With Cmd
                 .CommandType = CommandType.Text
                 .Connection = Con
@@ -429,8 +424,7 @@ Public Class frmInsertStudent
     End Sub
 
     ''' <summary>
-    ''' Picking a level in the add group reloads the section list in the edit group too, through
-    ''' LoadDataSection.
+    ''' Picking a level in the add group reloads the add group's section list.
     ''' </summary>
     Private Sub cbLevel_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbLevel.SelectedIndexChanged
         Dim LEVEL_ID As Integer
@@ -444,7 +438,7 @@ Public Class frmInsertStudent
             Case 3
                 LEVEL_ID = 14
         End Select
-        Call LoadDataSection(LEVEL_ID)
+        Call LoadDataSection(LEVEL_ID, cbSection)
     End Sub
 
     Private Sub cbLevelEdit_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbLevelEdit.SelectedIndexChanged
@@ -459,6 +453,6 @@ Public Class frmInsertStudent
             Case 3
                 LEVEL_ID = 14
         End Select
-        Call LoadDataSection(LEVEL_ID)
+        Call LoadDataSection(LEVEL_ID, cbSectionEdit)
     End Sub
 End Class

@@ -11,6 +11,8 @@ Public Class frmInvoicePerDay_rpt
             objRpt.SetParameterValue("SelectDate", SelectDate)
             objRpt.SetParameterValue("CAMPUS_ID", config.campus_id)
 
+            ' The report shown before this one is released.
+            If CrystalReportViewer1.ReportSource IsNot Nothing Then CrystalReportViewer1.ReportSource.Dispose()
             CrystalReportViewer1.ReportSource = objRpt
             CrystalReportViewer1.Refresh()
 

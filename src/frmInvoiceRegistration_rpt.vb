@@ -106,6 +106,8 @@ Public Class frmInvoiceRegistration_rpt
             Case 5
                 PrintInvoice_SK()
         End Select
+        ' The printed report is released with the form.
+        If CrystalReportViewer1.ReportSource IsNot Nothing Then CrystalReportViewer1.ReportSource.Dispose()
         ' This runs after the print call returns, even when printing failed, because each print
         ' method catches its own errors.
         Me.Close()

@@ -2,8 +2,8 @@ Imports Oracle.DataAccess.Client
 
 Public Class frmInvoiceSearch
     ''' <summary>
-    ''' Set true only after a receipt's items have loaded. A new search sets it back to false, so
-    ''' the print and cancel buttons need a fresh row click first.
+    ''' Set true only after a receipt's items have loaded. A new search or a cancel sets it back to
+    ''' false, so the print and cancel buttons need a fresh row click first.
     ''' </summary>
     Dim SelectRow As Boolean = False
     Private Sub LoadItemReceipt()
@@ -246,10 +246,11 @@ Public Class frmInvoiceSearch
         Finally
             cn.Dispose()
         End Try
-        ' Both grids are cleared even when the update fails. The user has to search again to see
-        ' the receipt's current status.
+        ' Both grids and the row selection are cleared even when the update fails. The user has to
+        ' search again to see the receipt's current status.
         Me.dgReceipt.DataSource = Nothing
         Me.dgItem.DataSource = Nothing
+        SelectRow = False
 
     End Sub
 

@@ -128,6 +128,8 @@ Public Class frmInvoice_rpt
                 PrintInvoice_SK()
 
         End Select
+        ' The printed report is released with the form.
+        If CrystalReportViewer1.ReportSource IsNot Nothing Then CrystalReportViewer1.ReportSource.Dispose()
         ' Runs whether or not printing succeeded.
         Me.Close()
     End Sub

@@ -4,10 +4,11 @@ Public Class frmItem
 
 
     ''' <summary>
-    ''' Resets both the add and edit inputs. Only "INSERT" moves the view combo to the category just
-    ''' used, so the grid shows the new item.
+    ''' Resets both the add and edit inputs, and the row selection with them. Only "INSERT" moves the
+    ''' view combo to the category just used, so the grid shows the new item.
     ''' </summary>
     Private Sub Clear_Input(ByVal action As String)
+        Can_Edit = False
         ' The indexes line up because the three category tables are filled by one query with the
         ' same ORDER BY. Setting this index raises cbCategory_SelectedIndexChanged, which reloads
         ' the grid.
@@ -162,9 +163,9 @@ Public Class frmItem
                     .Parameters.Clear()
                     .Parameters.Add(":CATEGORY_ID", OracleDbType.Int32).Value = cbCategoryNew.SelectedValue
                     .Parameters.Add(":ITEM_NAME", OracleDbType.Varchar2).Value = txtItemNew.Text.Trim.ToString
-                    ' The amount is sent as Single, so "1500.50" is stored as 1500.5. Text that is
-                    ' not a number makes CSng throw, and the Catch shows the message.
-                    .Parameters.Add(":DEFAULT_AMOUNT", OracleDbType.Single).Value = CSng(txtAmountNew.Text)
+                    ' The amount is sent as Decimal, so "1500.50" is stored as 1500.5. Text that is
+                    ' not a number makes CDec throw, and the Catch shows the message.
+                    .Parameters.Add(":DEFAULT_AMOUNT", OracleDbType.Decimal).Value = CDec(txtAmountNew.Text)
 
                     .CommandType = CommandType.Text
                     .Connection = OraConnect
@@ -172,6 +173,8 @@ Public Class frmItem
                     .ExecuteNonQuery()
                 End With
                 MessageBox.Show("บันทึกข้อมูลเรียบร้อย", "Information", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1)
+                ' The inputs are cleared only after a save, so a failed insert keeps what was typed.
+                Clear_Input("INSERT")
             Catch ex As Exception
                 MessageBox.Show(ex.Message.ToString)
             Finally
@@ -180,7 +183,6 @@ Public Class frmItem
         End With
         ' The grid reloads whether or not the insert succeeded.
         LoadData()
-        Clear_Input("INSERT")
     End Sub
     Dim Can_Edit As Boolean
     ''' <summary>
@@ -196,6 +198,8 @@ Public Class frmItem
         txtAmountEdit.Text = dgItem.CurrentRow.Cells(1).Value.ToString
         ' The row ID is kept in the Tag, and btnEdit and btnDelete use it as the key.
         txtItemEdit.Tag = dgItem.CurrentRow.Cells(2).Value.ToString
+        ' The row's MASTER is kept too, so btnDelete checks the row that the Tag names.
+        cbMasterEdit.Tag = dgItem.CurrentRow.Cells(4).Value
         cbCategoryEdit.SelectedValue = dgItem.CurrentRow.Cells(3).Value
         ' MASTER becomes the combo index, so a stored value outside 0 and 1 cannot be shown here.
         cbMasterEdit.SelectedIndex = dgItem.CurrentRow.Cells(4).Value.ToString
@@ -234,7 +238,7 @@ Public Class frmItem
                 With OraCmdInsert
                     .Parameters.Clear()
                     .Parameters.Add(":A", OracleDbType.Varchar2).Value = txtItemEdit.Text.Trim.ToString
-                    .Parameters.Add(":B", OracleDbType.Single).Value = CSng(txtAmountEdit.Text)
+                    .Parameters.Add(":B", OracleDbType.Decimal).Value = CDec(txtAmountEdit.Text)
                     .Parameters.Add(":C", OracleDbType.Int32).Value = CInt(cbCategoryEdit.SelectedValue)
                     .Parameters.Add(":D", OracleDbType.Int32).Value = CInt(txtItemEdit.Tag)
                     .CommandType = CommandType.Text
@@ -258,7 +262,7 @@ Public Class frmItem
 
         ' Rows with MASTER = 1 are refused. Can_Edit has already been cleared, so the row must be
         ' clicked again before any further action.
-        If dgItem.CurrentRow.Cells(4).Value = 1 Then
+        If cbMasterEdit.Tag = 1 Then
             MessageBox.Show("รายการนี้เป็นรายการหลักไม่สามารถลบหรือแก้ไขได้", "Information", MessageBoxButtons.OK, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button1)
             Exit Sub
         End If
@@ -300,7 +304,7 @@ Public Class frmItem
 
     ''' <summary>
     ''' Non-numeric text is flagged here, and the text is selected for correction. The insert still
-    ''' parses with CSng, and any failure goes to its Catch.
+    ''' parses with CDec, and any failure goes to its Catch.
     ''' </summary>
     Private Sub txtAmountNew_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles txtAmountNew.Validating
 

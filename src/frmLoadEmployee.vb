@@ -5,8 +5,8 @@ Public Class frmLoadEmployee
 
 
     ''' <summary>
-    ''' Runs clear, copy and merge in that order. Each step catches and shows its own errors, so
-    ''' later steps still run and the completion message always appears.
+    ''' Runs clear, copy and merge in that order. Each step catches and shows its own errors; a
+    ''' failed copy is not merged, and the completion message appears only after a full run.
     ''' </summary>
     Private Sub btnLoad_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnLoad.Click
         btnLoad.Text = "กรุณารอสักครู่"
@@ -16,21 +16,19 @@ Public Class frmLoadEmployee
         Application.DoEvents()
 
         DeleteCustomerTEMP()
-        Step1()
-        Step2()
+        Dim done As Boolean = Step1() AndAlso Step2()
 
         Me.Cursor = Cursors.Default
 
-        MessageBox.Show("นำเข้าข้อมูลเรียบร้อย", "Information", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1)
+        If done Then MessageBox.Show("นำเข้าข้อมูลเรียบร้อย", "Information", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1)
         btnLoad.Enabled = True
         btnLoad.Text = "Load"
     End Sub
     ''' <summary>
     ''' Copies every staff row into CUSTOMER_TEMP tagged with this campus, TYPE 2 and INPUTTYPE 1.
-    ''' If a row fails part way, the rows already inserted stay in staging and Step2 still merges
-    ''' them.
+    ''' Returns False when a row fails part way, and then the rows already copied are not merged.
     ''' </summary>
-    Private Sub Step1()
+    Private Function Step1() As Boolean
         Dim oradb_hr As String = config.oradb
         Dim conn1 As New Oracle.DataAccess.Client.OracleConnection(oradb_hr)
         Dim conn2 As New Oracle.DataAccess.Client.OracleConnection(config.oradb)
@@ -60,7 +58,7 @@ Public Class frmLoadEmployee
             Dim myData(10) As String
             While dr.Read
                 ' This column has no ToString, so a null department code fails the conversion and
-                ' stops the copy at that row.
+                ' stops the import at that row.
                 myData(0) = dr("ORGANIZE_ID")
                 myData(1) = dr("TITLE").ToString
                 myData(2) = dr("FNAME").ToString
@@ -96,26 +94,28 @@ Public Class frmLoadEmployee
                 cmdOra.ExecuteNonQuery()
             End While
             dr.Close()
-
+            Return True
         Catch ex As Exception
             MessageBox.Show(ex.Message.ToString)
         Finally
             conn1.Dispose()
             conn2.Dispose()
         End Try
-    End Sub
+        Return False
+    End Function
     ''' <summary>
     ''' The key includes ORGANIZE_ID and DESC4, so a staff member whose department changes gets a
     ''' new CUSTOMER row rather than an update. If two staging rows match one customer row, Oracle
     ''' rejects the whole merge.
     ''' </summary>
-    Private Sub Step2()
+    Private Function Step2() As Boolean
         Dim conn As New Oracle.DataAccess.Client.OracleConnection(config.oradb)
         Try
             conn.Open()
             Dim cmdText As String = "MERGE INTO CUSTOMER C"
-            cmdText &= " USING CUSTOMER_TEMP CT"
-            cmdText &= " ON (C.STUDENT_NO = CT.STUDENT_NO AND C.TYPE = 2 AND CT.TYPE = 2 AND C.DESC4 = CT.DESC4 AND C.ORGANIZE_ID = CT.ORGANIZE_ID AND CT.CAMPUS_ID = " & config.campus_id & ")"
+            ' Only this campus's staging rows are merged; another campus's rows stay for its own run.
+            cmdText &= " USING (SELECT * FROM CUSTOMER_TEMP WHERE CAMPUS_ID = " & config.campus_id & ") CT"
+            cmdText &= " ON (C.STUDENT_NO = CT.STUDENT_NO AND C.TYPE = 2 AND CT.TYPE = 2 AND C.DESC4 = CT.DESC4 AND C.ORGANIZE_ID = CT.ORGANIZE_ID)"
             cmdText &= " WHEN MATCHED THEN"
             cmdText &= " UPDATE SET"
             cmdText &= " C.FNAME = CT.FNAME,"
@@ -128,12 +128,14 @@ Public Class frmLoadEmployee
             Dim cmdOra As New Oracle.DataAccess.Client.OracleCommand(cmdText, conn)
             cmdOra.CommandType = Data.CommandType.Text
             cmdOra.ExecuteNonQuery()
+            Return True
         Catch ex As Exception
             MessageBox.Show(ex.Message.ToString)
         Finally
             conn.Dispose()
         End Try
-    End Sub
+        Return False
+    End Function
     ''' <summary>
     ''' Must run before Step1, because Step2 reads every staging row of this campus and leftover
     ''' rows would be merged again.

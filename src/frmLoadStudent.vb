@@ -1,8 +1,8 @@
 Public Class frmLoadStudent
 
     ''' <summary>
-    ''' Runs clear, copy and merge in that order. Each step catches and shows its own errors, so
-    ''' later steps still run and the completion message always appears.
+    ''' Runs clear, copy and merge in that order. Each step catches and shows its own errors; a
+    ''' failed copy is not merged, and the completion message appears only after a full run.
     ''' </summary>
     Private Sub btnLoad_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnLoad.Click
         btnLoad.Text = "กรุณารอสักครู่"
@@ -14,20 +14,19 @@ Public Class frmLoadStudent
         DeleteCustomerTEMP()
         ' SelectedValue is the faculty ID loaded by LoadDataFaculty; with an empty list it is
         ' Nothing, which converts to 0.
-        Step1(cbFaculty.SelectedValue)
-        Step2()
+        Dim done As Boolean = Step1(cbFaculty.SelectedValue) AndAlso Step2()
 
         Me.Cursor = Cursors.Default
-        MessageBox.Show("นำเข้าข้อมูลเรียบร้อย", "Information", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1)
+        If done Then MessageBox.Show("นำเข้าข้อมูลเรียบร้อย", "Information", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1)
         btnLoad.Enabled = True
         btnLoad.Text = "Load"
     End Sub
     ''' <summary>
     ''' Copies only the chosen faculty's students into staging with TYPE 1, together with level,
-    ''' section and status. Rows inserted before a failure stay in staging and Step2 still merges
-    ''' them.
+    ''' section and status. Returns False after a failure, and then the rows already copied are
+    ''' not merged.
     ''' </summary>
-    Private Sub Step1(ByVal faculty_id As Integer)
+    Private Function Step1(ByVal faculty_id As Integer) As Boolean
         Dim oradb_hr As String = config.oradb
         Dim conn1 As New Oracle.DataAccess.Client.OracleConnection(oradb_hr)
         Dim conn2 As New Oracle.DataAccess.Client.OracleConnection(config.oradb)
@@ -50,7 +49,7 @@ Public Class frmLoadStudent
             Dim myData(12) As String
             While dr.Read
                 ' This column has no ToString, so a null department code fails the conversion and
-                ' stops the copy at that row.
+                ' stops the import at that row.
                 myData(0) = dr("ORGANIZE_ID")
                 myData(1) = dr("TITLE").ToString
                 myData(2) = dr("FNAME").ToString
@@ -91,7 +90,7 @@ Public Class frmLoadStudent
                 cmdOra.ExecuteNonQuery()
             End While
             dr.Close()
-
+            Return True
         Catch ex As Exception
             ' The suffix tells which step failed, since every step reports through a bare message
             ' box.
@@ -100,17 +99,19 @@ Public Class frmLoadStudent
             conn1.Dispose()
             conn2.Dispose()
         End Try
-    End Sub
-    Private Sub Step2()
+        Return False
+    End Function
+    Private Function Step2() As Boolean
         Dim conn As New Oracle.DataAccess.Client.OracleConnection(config.oradb)
         Try
             conn.Open()
             Dim cmdText As String = "MERGE INTO CUSTOMER C"
-            cmdText &= " USING CUSTOMER_TEMP CT"
+            ' Only this campus's staging rows are merged; another campus's rows stay for its own run.
+            cmdText &= " USING (SELECT * FROM CUSTOMER_TEMP WHERE CAMPUS_ID = " & config.campus_id & ") CT"
             ' Matches on student number and type only, so a student whose department, level,
             ' section or status changes is updated in place. If two staging rows match one
             ' customer row, Oracle rejects the whole merge.
-            cmdText &= " ON (C.STUDENT_NO = CT.STUDENT_NO AND C.TYPE = 1 AND CT.TYPE = 1 AND CT.CAMPUS_ID = " & config.campus_id & ")"
+            cmdText &= " ON (C.STUDENT_NO = CT.STUDENT_NO AND C.TYPE = 1 AND CT.TYPE = 1)"
             cmdText &= " WHEN MATCHED THEN"
             cmdText &= " UPDATE SET"
             cmdText &= " C.FNAME = CT.FNAME,"
@@ -127,13 +128,14 @@ Public Class frmLoadStudent
             Dim cmdOra As New Oracle.DataAccess.Client.OracleCommand(cmdText, conn)
             cmdOra.CommandType = Data.CommandType.Text
             cmdOra.ExecuteNonQuery()
-
+            Return True
         Catch ex As Exception
             MessageBox.Show(ex.Message.ToString & " CODE : Step 2")
         Finally
             conn.Dispose()
         End Try
-    End Sub
+        Return False
+    End Function
     ''' <summary>
     ''' Must run before Step1, because Step2 reads every staging row of this campus and rows left
     ''' from an earlier faculty would be merged again.

@@ -58,13 +58,12 @@ Public Class frmMain
 
 
     ''' <summary>
-    ''' All three boxes must be non-empty before CInt runs, because CInt throws on an empty string.
-    ''' txtRefNo must still hold an integer, or CInt throws on text such as "12a". The check reads
-    ''' the toolbar boxes directly, so it uses whatever is typed even if the save button was never
-    ''' pressed.
+    ''' All three boxes must be filled, and txtRefNo must hold a number (not text such as "12a"),
+    ''' before CInt runs. The check reads the toolbar boxes directly, so it uses whatever is typed
+    ''' even if the save button was never pressed.
     ''' </summary>
     Private Sub paymentMenu_4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles paymentMenu_4.Click
-        If txtBookNo.Text.Length = 0 Or txtRefNo.Text.Length = 0 Or txtAuthor.Text.Length = 0 Then
+        If txtBookNo.Text.Length = 0 Or Not IsNumeric(txtRefNo.Text) Or txtAuthor.Text.Length = 0 Then
             MessageBox.Show("กรุณากรอกเลขที่/เล่มที่ใบเสร็จ/ผู้บันทึกข้อมูล", "Information", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1)
             txtBookNo.Focus()
         Else
@@ -118,7 +117,7 @@ Public Class frmMain
     ''' pair needs an explicit Yes before the registration form opens.
     ''' </summary>
     Private Sub paymentMenu_1_1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles paymentMenu_1_1.Click
-        If txtBookNo.Text.Length = 0 Or txtRefNo.Text.Length = 0 Or txtAuthor.Text.Length = 0 Then
+        If txtBookNo.Text.Length = 0 Or Not IsNumeric(txtRefNo.Text) Or txtAuthor.Text.Length = 0 Then
             MessageBox.Show("กรุณากรอกเลขที่/เล่มที่ใบเสร็จ/ผู้บันทึกข้อมูล", "Information", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1)
             txtBookNo.Focus()
         Else
@@ -182,10 +181,14 @@ Public Class frmMain
 
     ''' <summary>
     ''' The book number is stored as text and the receipt number as an integer, so "007" stays "007"
-    ''' as a book number but becomes 7 as a receipt number. CInt throws if txtRefNo is empty or
-    ''' non-numeric.
+    ''' as a book number but becomes 7 as a receipt number. An empty or non-numeric txtRefNo gets
+    ''' the payment gate's message and nothing is saved.
     ''' </summary>
     Private Sub ToolStripButton1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripButton1.Click
+        If Not IsNumeric(txtRefNo.Text) Then
+            MessageBox.Show("กรุณากรอกเลขที่/เล่มที่ใบเสร็จ/ผู้บันทึกข้อมูล", "Information", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1)
+            Return
+        End If
         config.BookNO = txtBookNo.Text
         config.RefNo = CInt(txtRefNo.Text)
         config.Author = txtAuthor.Text.Trim

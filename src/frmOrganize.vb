@@ -15,12 +15,12 @@ Public Class frmOrganize
         Application.DoEvents()
 
         ' Order matters: the staging table is emptied, refilled, then merged. Each step catches
-        ' and shows its own error, so later steps and the success message still run.
+        ' and shows its own error; a failed copy is not merged, and only a full run is reported
+        ' as done.
         DeleteOrganizeTEMP()
-        Step1()
-        Step2()
+        Dim done As Boolean = Step1() AndAlso Step2()
         Me.Cursor = Cursors.Default
-        MessageBox.Show("นำเข้าข้อมูลเรียบร้อย", "Information", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1)
+        If done Then MessageBox.Show("นำเข้าข้อมูลเรียบร้อย", "Information", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1)
         btnLoad.Enabled = True
         btnLoad.Text = "Load"
     End Sub
@@ -29,7 +29,7 @@ Public Class frmOrganize
         Me.Close()
     End Sub
 
-    Private Sub Step1()
+    Private Function Step1() As Boolean
         Dim Conn As OracleConnection
         Dim ConnTran As OracleConnection
         Dim SQL As String
@@ -85,15 +85,17 @@ Public Class frmOrganize
 
             End While
             XrdB.Close()
+            Return True
         Catch ex As Exception
             MessageBox.Show(ex.Message.ToString)
         Finally
             Conn.Dispose()
             ConnTran.Dispose()
         End Try
-    End Sub
+        Return False
+    End Function
 
-    Private Sub Step2()
+    Private Function Step2() As Boolean
         Dim db As OracleConnection
         Dim updateDB As String
         Dim cmdDB As OracleCommand
@@ -101,26 +103,27 @@ Public Class frmOrganize
         db = New OracleConnection(config.oradb)
         Try
             db.Open()
-            ' A row matches only if id, parent, campus and type are all equal. A department whose
-            ' parent or campus changed is inserted as a new row. A matched row only gets its name
-            ' updated.
+            ' A row matches on its id alone, so a department whose parent or campus changed, or is
+            ' empty, is updated in place and never inserted twice.
             updateDB = "MERGE INTO organize o"
             updateDB &= " USING organize_temp ot"
-            updateDB &= " ON (o.id = ot.id and o.parent_id = ot.parent_id and o.campus_id = ot.campus_id and o.org_type = ot.org_type)"
+            updateDB &= " ON (o.id = ot.id)"
             updateDB &= " WHEN MATCHED THEN"
-            updateDB &= " UPDATE SET o.NAME = ot.NAME"
+            updateDB &= " UPDATE SET o.NAME = ot.NAME, o.parent_id = ot.parent_id, o.campus_id = ot.campus_id"
             updateDB &= " WHEN NOT MATCHED THEN"
             updateDB &= " INSERT(ID, parent_id, campus_id, name, org_type)"
             updateDB &= " VALUES(ot.id,ot.parent_id, ot.campus_id,ot.name,11)"
             cmdDB = New OracleCommand(updateDB, db)
             cmdDB.CommandType = CommandType.Text
             cmdDB.ExecuteNonQuery()
+            Return True
         Catch ex As Exception
             MessageBox.Show(ex.Message.ToString)
         Finally
             db.Dispose()
         End Try
-    End Sub
+        Return False
+    End Function
     Private Sub DeleteOrganizeTEMP()
         Dim db As OracleConnection
         Dim SQL As String

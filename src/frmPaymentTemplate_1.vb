@@ -98,11 +98,11 @@ Public Class frmPaymentTemplate_1
         DisableInput()
         CustomerInDB = True
 
-        config.TITLE = Me.dgCustomer.CurrentRow.Cells(0).Value
         ' Appending "" turns a DBNull cell into an empty string.
+        config.TITLE = Me.dgCustomer.CurrentRow.Cells(0).Value & ""
         config.FNAME = Me.dgCustomer.CurrentRow.Cells(1).Value & ""
         config.LNAME = Me.dgCustomer.CurrentRow.Cells(2).Value & ""
-        config.CCODE = Me.dgCustomer.CurrentRow.Cells(3).Value
+        config.CCODE = Me.dgCustomer.CurrentRow.Cells(3).Value & ""
         config.ORGANIZE = Me.dgCustomer.CurrentRow.Cells(4).Value
         config.CUSTOMER_ID = Me.dgCustomer.CurrentRow.Cells(5).Value
 

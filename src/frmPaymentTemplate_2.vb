@@ -154,9 +154,9 @@ Public Class frmPaymentTemplate_2
             End With
             ReceiptID = (objparam.Value.ToString)
             For i = 0 To dgItemTemplate.RowCount - 1
-                ' Only items with an amount above zero are saved. Column 2 holds the hidden
-                ' ITEM_ID.
-                If dgItemTemplate.Rows(i).Cells(1).Value > 0 Then
+                ' Only items with a nonzero amount are saved, as the total counts them. Column 2
+                ' holds the hidden ITEM_ID.
+                If dgItemTemplate.Rows(i).Cells(1).Value <> 0 Then
                     cmd.Parameters.Clear()
                     str = "INSERT INTO ITEM_TEMPLATE_RECEIPT(RECEIPT_ID,ITEM_TEMPLATE_ITEM_ID,ITEM_TEMPLATE_TEMPLATE_ID,AMOUNT) "
                     str += " Values(" & ReceiptID

@@ -139,15 +139,15 @@ Public Class frmRegistration_2
 
         Dim conn As New OracleConnection(config.oradb)
 
-        ' Only rows with a positive amount become receipt items. The same test decides which rows
-        ' are inserted below.
+        ' Only rows with a nonzero amount become receipt items, as the total counts them. The same
+        ' test decides which rows are inserted below.
         For i As Integer = 0 To dgItemTemplate.RowCount - 1
-            If dgItemTemplate.Rows(i).Cells(3).Value > 0 Then
+            If dgItemTemplate.Rows(i).Cells(3).Value <> 0 Then
                 iRecCount = iRecCount + 1
             End If
         Next i
 
-        ' The save is refused once 12 or more rows carry a positive amount.
+        ' The save is refused once 12 or more rows carry an amount.
         If iRecCount > 11 Then
             MessageBox.Show("ไม่สามารถพิมพ์ใบเสร็จที่มีจำนวนรายการมากกว่า 12 รายการได้ " & vbCrLf & "กรุณาแยกรายการในใบเสร็จเป็น 2 ใบ", "Information", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             Exit Sub
@@ -220,7 +220,7 @@ Public Class frmRegistration_2
 
 
             For i As Integer = 0 To dgItemTemplate.RowCount - 1
-                If dgItemTemplate.Rows(i).Cells(3).Value > 0 Then
+                If dgItemTemplate.Rows(i).Cells(3).Value <> 0 Then
 
                     ' The header parameters, including the output :p1, must be removed first, or
                     ' they would bind to the item placeholders.
@@ -311,9 +311,10 @@ Public Class frmRegistration_2
                             dgItemTemplate.Rows(i).Cells(3).Value = dgItemTemplate.Rows(i).Cells(1).Value * dgItemTemplate.Rows(i).Cells(2).Value
                         Else
                             ' When the credit count or the price is not numeric, both are reset to
-                            ' 0.
+                            ' 0, and so is the amount.
                             dgItemTemplate.Rows(i).Cells(1).Value = 0
                             dgItemTemplate.Rows(i).Cells(2).Value = 0
+                            dgItemTemplate.Rows(i).Cells(3).Value = 0
 
                         End If
                     End If

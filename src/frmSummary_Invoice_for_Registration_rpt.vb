@@ -15,6 +15,8 @@ Public Class frmSummary_Invoice_for_Registration_rpt
             obj.SetParameterValue("StartDate", StartDate)
             obj.SetParameterValue("EndDate", EndDate)
             obj.SetParameterValue("CAMPUS_ID", config.campus_id)
+            ' The report shown before this one is released.
+            If CrystalReportViewer1.ReportSource IsNot Nothing Then CrystalReportViewer1.ReportSource.Dispose()
             CrystalReportViewer1.ReportSource = obj
             CrystalReportViewer1.Refresh()
         Catch ex As Exception

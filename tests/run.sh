@@ -9,8 +9,14 @@ bash stubs/signin-url.sh tests/ZalviVo.Tests/bin/Debug/ZalviVo.Tests.exe.config 
 bash stubs/start-db.sh --fresh || exit 1
 rm -rf "${XDG_DATA_HOME:-$HOME/.local/share}/ZalviVo.Tests"  # the settings the tests saved, like the database, start fresh
 out=tests/ZalviVo.Tests/bin/Debug
-MONO_IOMAP=all xvfb-run -a -s "-screen 0 1280x1024x24" mono "$out/ZalviVo.Tests.exe" "$out/TestResult.xml" "$@"
+# Xvfb picks a free display itself and writes its number once it takes connections.
+rm -f "$out/display"
+Xvfb -displayfd 3 -screen 0 1280x1024x24 -nolisten tcp 3>"$out/display" 2>/dev/null &
+xvfb=$!
+for _ in $(seq 100); do [ -s "$out/display" ] && break; sleep 0.1; done
+DISPLAY=:$(cat "$out/display") MONO_IOMAP=all mono "$out/ZalviVo.Tests.exe" "$out/TestResult.xml" "$@"
 status=$?
+kill $xvfb
 python3 - "$out/TestResult.xml" <<'PY'
 import sys, xml.etree.ElementTree as ET
 r = ET.parse(sys.argv[1]).getroot()

@@ -85,11 +85,11 @@ Namespace Oracle.DataAccess.Client
 
         ''' <summary>
         ''' MERGE INTO t USING s ON (c) WHEN MATCHED THEN UPDATE SET ... WHEN NOT MATCHED THEN
-        ''' INSERT (...) VALUES (...) becomes an UPDATE ... JOIN, then an INSERT ... SELECT of the
-        ''' source rows that match no target row.
+        ''' INSERT (...) VALUES (...), where s is a table or a (subquery) with its alias, becomes an
+        ''' UPDATE ... JOIN, then an INSERT ... SELECT of the source rows that match no target row.
         ''' </summary>
         Private Shared Function Merge(sql As String) As String
-            Dim m = Regex.Match(sql, "^\s*MERGE\s+INTO\s+(?<t>[\w.]+)(?<ta>\s+(?!USING\b)\w+)?\s+USING\s+(?<s>[\w.]+(?:\s+(?!ON\b)\w+)?)\s+ON\s*(?<on>\(.*?\))\s*WHEN\s+MATCHED\s+THEN\s+UPDATE\s+SET\s+(?<set>.*?)\s*WHEN\s+NOT\s+MATCHED\s+THEN\s+INSERT\s*(?<cols>\(.*?\))\s*VALUES\s*\((?<vals>.*)\)\s*$", Opts)
+            Dim m = Regex.Match(sql, "^\s*MERGE\s+INTO\s+(?<t>[\w.]+)(?<ta>\s+(?!USING\b)\w+)?\s+USING\s+(?<s>(?:\(.*?\)|[\w.]+)(?:\s+(?!ON\b)\w+)?)\s+ON\s*(?<on>\(.*?\))\s*WHEN\s+MATCHED\s+THEN\s+UPDATE\s+SET\s+(?<set>.*?)\s*WHEN\s+NOT\s+MATCHED\s+THEN\s+INSERT\s*(?<cols>\(.*?\))\s*VALUES\s*\((?<vals>.*)\)\s*$", Opts)
             If Not m.Success Then Return sql
             Dim t = m.Groups("t").Value & m.Groups("ta").Value
             Return String.Format("UPDATE {0} JOIN {1} ON {2} SET {3}; INSERT INTO {4} {5} SELECT {6} FROM {1} WHERE NOT EXISTS (SELECT 1 FROM {0} WHERE {2})",

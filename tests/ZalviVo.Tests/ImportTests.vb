@@ -5,7 +5,7 @@ Public Class ImportTests
     ''' <summary>Takes this class's campus-1 majors out of the lists other forms show.</summary>
     <TearDown>
     Public Sub DropMajors()
-        Exec("DELETE FROM ORGANIZE WHERE ID IN (7201, 7202, 7401, 7402)")
+        Exec("DELETE FROM ORGANIZE WHERE ID IN (7201, 7202, 7401, 7402, 7403, 7404)")
     End Sub
 
     Private Function OpenOrganize() As frmOrganize
@@ -33,15 +33,15 @@ Public Class ImportTests
     End Sub
 
     <Test>
-    Public Sub OrganizeLoadRenamesAKnownMajorWithoutAddingIt()
+    Public Sub OrganizeLoadUpdatesAKnownMajorWithoutAddingIt()
         Exec("DELETE FROM ORGANIZE WHERE ID = 7102")
-        Exec("INSERT INTO ORGANIZE (ID, PARENT_ID, CAMPUS_ID, NAME, ORG_TYPE) VALUES (7102, 7100, 4, 'ชื่อเดิม', 11)")
-        RegistrarMajor(7102, 7100, 4, "ชื่อใหม่ 7102")
+        Exec("INSERT INTO ORGANIZE (ID, PARENT_ID, CAMPUS_ID, NAME, ORG_TYPE) VALUES (7102, 7100, NULL, 'ชื่อเดิม', 11)")
+        RegistrarMajor(7102, 7105, 4, "ชื่อใหม่ 7102")
         OpenOrganize().btnLoad.PerformClick()
         Assert.AreEqual({"นำเข้าข้อมูลเรียบร้อย"}, Dialogs.Texts.ToArray())
-        Dim t = Rows("SELECT NAME FROM ORGANIZE WHERE ID = 7102")
+        Dim t = Rows("SELECT NAME, PARENT_ID, CAMPUS_ID FROM ORGANIZE WHERE ID = 7102")
         Assert.AreEqual(1, t.Rows.Count)
-        Assert.AreEqual("ชื่อใหม่ 7102", t.Rows(0)(0))
+        Assert.AreEqual({"ชื่อใหม่ 7102", 7105D, 4D}, t.Rows(0).ItemArray)
     End Sub
 
     ''' <summary>A major of campus 1 as the program lists it, replacing any left by an earlier run.</summary>
@@ -79,6 +79,19 @@ Public Class ImportTests
         Assert.AreEqual(2, t.Rows.Count)
         Assert.AreEqual({"IMP7201001", "นาย", "สมชาย", "นำเข้า", 7201D, 1D, 12D, 3D, 10D}, t.Rows(0).ItemArray)
         Assert.AreEqual({"IMP7201002", "นางสาว"}, t.Rows(1).ItemArray.Take(2).ToArray())
+    End Sub
+
+    <Test>
+    Public Sub LoadStudentLeavesAnotherCampussStagedStudents()
+        Major(7202)
+        RegistrarStudent(7202, 1, "คนนี้", "IMP7202101")
+        Exec("DELETE FROM CUSTOMER_TEMP WHERE STUDENT_NO = 'IMP7202102'")
+        Exec("DELETE FROM CUSTOMER WHERE STUDENT_NO = 'IMP7202102'")
+        Exec("INSERT INTO CUSTOMER_TEMP (ORGANIZE_ID, FNAME, STUDENT_NO, CAMPUS_ID, TYPE, INPUTTYPE) VALUES (2999, 'วิทยาเขตอื่น', 'IMP7202102', 2, 1, 1)")
+        LoadStudents(7202)
+        Assert.AreEqual({"นำเข้าข้อมูลเรียบร้อย"}, Dialogs.Texts.ToArray())
+        Assert.AreEqual(1, CInt(Scalar("SELECT COUNT(*) FROM CUSTOMER WHERE STUDENT_NO = 'IMP7202101'")))
+        Assert.AreEqual(0, CInt(Scalar("SELECT COUNT(*) FROM CUSTOMER WHERE STUDENT_NO = 'IMP7202102'")))
     End Sub
 
     <Test>
@@ -204,5 +217,34 @@ Public Class ImportTests
         form.btnEdit.PerformClick()
         Assert.AreEqual("รหัสนักศึกษาซ้ำ ไม่สามารถแก้ไขข้อมูลได้ กรุณาตรวจสอบ", Dialogs.Last)
         Assert.AreEqual({"คนแรก", "คนที่สอง"}, Rows("SELECT FNAME FROM CUSTOMER WHERE STUDENT_NO LIKE 'IMP7402%' ORDER BY STUDENT_NO").Rows.Cast(Of DataRow)().Select(Function(r) r(0)).ToArray())
+    End Sub
+
+    <Test>
+    Public Sub InsertStudentKeepsTheAddGroupsSectionsWhenTheEditLevelChanges()
+        Dim form = OpenInsertStudent(7403)
+        form.cbLevelEdit.SelectedIndex = 2
+        Add(form, 7403, "IMP7403001", "เพิ่ม")
+        Assert.AreEqual({"บันทึกข้อมูลเรียบร้อย"}, Dialogs.Texts.ToArray())
+        Assert.AreEqual({7D, 7403D}, Rows("SELECT LEVEL_ID, SECTION_ID FROM CUSTOMER WHERE STUDENT_NO = 'IMP7403001'").Rows(0).ItemArray)
+    End Sub
+
+    <Test>
+    Public Sub EditAndDeleteTakeTheClickedStudentAfterANewSearch()
+        Dim form = OpenInsertStudent(7404)
+        Const Student = "INSERT INTO CUSTOMER (ID, ORGANIZE_ID, TITLE, FNAME, LNAME, STUDENT_NO, LEVEL_ID, SECTION_ID, TYPE, INPUTTYPE) VALUES (CUSTOMER_ID_SEQ.NEXTVAL, 7404, 'นาย', :p0, 'เดิม', :p1, 7, 7404, 1, 0)"
+        Exec(Student, "คลิก", "IMP7404001")
+        Exec(Student, "ค้นหา", "IMP7404002")
+        SearchAndPick(form, "IMP7404001")
+        form.txtKeyword.Text = "IMP7404002"
+        form.btnSearch.PerformClick()
+        form.txtFNAMEEdit.Text = "แก้ไข"
+        form.btnEdit.PerformClick()
+        Assert.AreEqual({"แก้ไข", "ค้นหา"}, Rows("SELECT FNAME FROM CUSTOMER WHERE STUDENT_NO LIKE 'IMP7404%' ORDER BY STUDENT_NO").Rows.Cast(Of DataRow)().Select(Function(r) r(0)).ToArray())
+
+        SearchAndPick(form, "IMP7404001")
+        form.txtKeyword.Text = "IMP7404002"
+        form.btnSearch.PerformClick()
+        form.btnDelete.PerformClick()
+        Assert.AreEqual({"IMP7404002"}, Rows("SELECT STUDENT_NO FROM CUSTOMER WHERE STUDENT_NO LIKE 'IMP7404%'").Rows.Cast(Of DataRow)().Select(Function(r) r(0)).ToArray())
     End Sub
 End Class

@@ -56,6 +56,23 @@ Public Class MainWindowTests
     End Sub
 
     <Test>
+    Public Sub NonNumericReceiptNumberIsRefusedBySaveAndPaymentMenus()
+        ActiveSemester("1")
+        Dim main = LoginAdmin()
+        config.RefNo = 5
+        main.txtBookNo.Text = "MW-TYPO"
+        main.txtRefNo.Text = "12a"
+        main.txtAuthor.Text = "คุณ MW"
+        main.ToolStripButton1.PerformClick()
+        main.paymentMenu_4.PerformClick()
+        main.paymentMenu_1_1.PerformClick()
+        Assert.AreEqual({FillIn, FillIn, FillIn}, Dialogs.Texts.ToArray())
+        Assert.AreEqual(5, config.RefNo)
+        Assert.IsNull(Open(Of frmPaymentTemplate)())
+        Assert.IsNull(Open(Of frmRegistration)())
+    End Sub
+
+    <Test>
     Public Sub AdminChangesPasswordAndTheNextLoginTakesTheNewOne()
         ActiveSemester("1")
         Dim main = LoginAdmin()

@@ -58,6 +58,22 @@ Public Class PaymentTests
     End Sub
 
     <Test>
+    Public Sub StoredPayerWithoutCodeOrTitleLoadsWhenClicked()
+        Dim key = Unique()
+        Dim tid = MakeTemplate(key, 0, 0, 90D)
+        Exec("UPDATE CUSTOMER SET TITLE = NULL, DESC1 = NULL WHERE ID = :p0", MakeOutsider(key))
+        Dim main = Open(key, 121)
+        main.paymentMenu_4.PerformClick()
+        ZalviVo.My.Forms.frmPaymentTemplate.cbTemplate.SelectedValue = CDec(tid)
+        ZalviVo.My.Forms.frmPaymentTemplate.btnNext.PerformClick()
+        Dim payer = ZalviVo.My.Forms.frmPaymentTemplate_1
+        payer.txtKeyword.Text = key
+        payer.btnSearch.PerformClick()
+        ClickCell(payer.dgCustomer, 0, 1)
+        Assert.AreEqual({"ชื่อ" & key, "", "หน่วยงาน" & key}, {payer.txtFNAME.Text, payer.txtCustomerID.Text, payer.txtDesc2.Text})
+    End Sub
+
+    <Test>
     Public Sub RegistrationPaymentPricesCreditsSavesReceiptItemsAndPrints()
         Dim key = Unique()
         Dim tid = MakeTemplate(key, 1, 1, 0D, 500D)
@@ -92,6 +108,8 @@ Public Class PaymentTests
         Assert.AreEqual("700", reg.lblTotal.Text)
         Edit(reg.dgItemTemplate, 1, 3, "abc")
         Assert.AreEqual({"200", "0"}, {reg.lblTotal.Text, reg.dgItemTemplate.Rows(1).Cells(3).Value.ToString()})
+        Edit(reg.dgItemTemplate, 0, 1, "x")
+        Assert.AreEqual({"0", "0"}, {reg.lblTotal.Text, reg.dgItemTemplate.Rows(0).Cells(3).Value.ToString()})
         reg.Close()
 
         Dim pay = ToTemplatePayment(main, MakeTemplate(key & "T", 0, 0, 150D, 250D), key)

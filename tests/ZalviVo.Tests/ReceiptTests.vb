@@ -26,6 +26,12 @@ Public Class ReceiptTests
         Dim row = Rows("SELECT ACTIVE, CANCEL_DETAIL, AUTHOR_CANCEL, DATE_CANCEL FROM RECEIPT WHERE ID = :p0", rid).Rows(0)
         Assert.AreEqual({0D, "ชำรุด " & key, CDec(config.Author_ID)}, {row(0), row(1), row(2)})
         Assert.IsFalse(IsDBNull(row(3)))
+        ' The cleared grids leave no row to print or cancel until a new search and click.
+        Dim shown = Dialogs.Texts.Count
+        search.btnCancel.PerformClick()
+        search.btnPrint.PerformClick()
+        search.btnPrintInvoice.PerformClick()
+        Assert.AreEqual(shown, Dialogs.Texts.Count)
     End Sub
 
     <Test>

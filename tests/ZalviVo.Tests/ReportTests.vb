@@ -34,8 +34,13 @@ Public Class ReportTests
             Assert.AreEqual(r.Value, rpt.ResourceName)
             Assert.AreEqual(Date.Today, CDate(rpt.Parameters("SelectDate")).Date, r.Value)
             Assert.AreEqual(1, rpt.Parameters("CAMPUS_ID"), r.Value)
+            Dim released = False
+            AddHandler rpt.Disposed, Sub() released = True
             CType(f.Controls("dtSelectDate"), DateTimePicker).Value = March1
             Assert.AreEqual(March1, Report(viewer).Parameters("SelectDate"), r.Value)
+            Assert.IsTrue(released, r.Value)
+            CType(f.Controls("dtSelectDate"), DateTimePicker).Value = New Date(2028, 1, 2)
+            Assert.AreEqual(New Date(2028, 1, 2), Report(viewer).Parameters("SelectDate"), r.Value)
             f.Close()
         Next
     End Sub
@@ -86,6 +91,20 @@ Public Class ReportTests
         Dim p = RunReport(f.dtStartDate, f.dtEndDate, f.btnOK, f.CrystalReportViewer1, "rptByCategoryItem.rpt")
         Assert.AreEqual({a, b}, p("ITEM_ID"))
         Assert.AreEqual(cat, p("CATEGORY_ID"))
+    End Sub
+
+    <Test>
+    Public Sub ByCategoryItemTicksEveryItemOfAnotherCategoryWhileAllIsTicked()
+        Dim tag = Unique()
+        Dim first = NewCategory(tag & "a"), cat = NewCategory(tag & "b")
+        NewItem(first, tag & "a")
+        Dim a = NewItem(cat, tag & "ba"), b = NewItem(cat, tag & "bb")
+        Dim f = Opened(Of frmByCategoryItem_rpt)(main.สรปการรบชำระเงนแยกตามประเภทคาใชจายบญชยอยToolStripMenuItem)
+        Assert.IsTrue(f.chkSelect.Checked)
+        f.cbCategory.SelectedIndex = IndexOf(f.cbCategory.Items, first)
+        f.cbCategory.SelectedIndex = IndexOf(f.cbCategory.Items, cat)
+        Dim p = RunReport(f.dtStartDate, f.dtEndDate, f.btnOK, f.CrystalReportViewer1, "rptByCategoryItem.rpt")
+        Assert.AreEqual({a, b}, p("ITEM_ID"))
     End Sub
 
     <Test>
@@ -164,10 +183,12 @@ Public Class ReportTests
                 Dim invoice = ZalviVo.My.Forms.frmInvoice_rpt
                 Dim registration = ZalviVo.My.Forms.frmInvoiceRegistration_rpt
                 For Each f As Form In {invoice, registration}
+                    Dim released = WatchRelease(CType(f.Controls("CrystalReportViewer1"), CrystalReportViewer))
                     f.MdiParent = main
                     f.Show()
                     Application.DoEvents()
                     Assert.IsTrue(f.IsDisposed, f.Name)
+                    Assert.IsTrue(released(), f.Name)
                 Next
                 AssertReceipt(Report(invoice.CrystalReportViewer1), "rptInvoice" & suffixes(campus - 1), campus)
                 AssertReceipt(Report(registration.CrystalReportViewer1), "rptInvoiceRegistration" & suffixes(campus - 1), campus)
@@ -248,6 +269,13 @@ Public Class ReportTests
 
     Private Shared Function Report(viewer As CrystalReportViewer) As ReportClass
         Return CType(viewer.ReportSource, ReportClass)
+    End Function
+
+    ''' <summary>True, when asked, once a report that the viewer was handed has been disposed.</summary>
+    Private Shared Function WatchRelease(viewer As CrystalReportViewer) As Func(Of Boolean)
+        Dim released = False
+        AddHandler viewer.Controls(0).TextChanged, Sub() If viewer.ReportSource IsNot Nothing Then AddHandler CType(viewer.ReportSource, ReportDocument).Disposed, Sub() released = True
+        Return Function() released
     End Function
 
     Private Shared Function IndexOf(items As IList, id As Integer) As Integer

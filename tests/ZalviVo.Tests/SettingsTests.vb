@@ -130,6 +130,43 @@ Public Class SettingsTests
     End Sub
 
     <Test>
+    Public Sub DeleteChecksTheClickedItemAfterTheGridChanges()
+        Dim master = Unique("cat"), general = Unique("cat"), empty = Unique("cat")
+        Dim item = Unique("item")
+        NewItem(NewCategory(master), item, 1)
+        NewItem(NewCategory(general), Unique("item"))
+        NewCategory(empty)
+        Open(Function(m) m.settingMenu_3)
+        Dim form = ZalviVo.My.Forms.frmItem
+        For Each other In {general, empty}
+            Pick(form.cbCategory, master)
+            ClickRow(form.dgItem, 0, item)
+            Pick(form.cbCategory, other)
+            form.btnDelete.PerformClick()
+        Next
+        Assert.AreEqual({"รายการนี้เป็นรายการหลักไม่สามารถลบหรือแก้ไขได้", "รายการนี้เป็นรายการหลักไม่สามารถลบหรือแก้ไขได้"}, Dialogs.Texts.ToArray())
+        Assert.AreEqual(1, CInt(Scalar("SELECT COUNT(*) FROM ITEM WHERE NAME = :p0", item)))
+    End Sub
+
+    <Test>
+    Public Sub InsertEndsTheEditOfTheClickedItem()
+        Dim category = Unique("cat")
+        Dim item = Unique("item")
+        NewItem(NewCategory(category), item)
+        Open(Function(m) m.settingMenu_3)
+        Dim form = ZalviVo.My.Forms.frmItem
+        Pick(form.cbCategory, category)
+        ClickRow(form.dgItem, 0, item)
+        Pick(form.cbCategoryNew, category)
+        form.txtItemNew.Text = Unique("item")
+        form.txtAmountNew.Text = "50"
+        form.btnInsert.PerformClick()
+        form.btnEdit.PerformClick()
+        Assert.AreEqual({Saved}, Dialogs.Texts.ToArray())
+        Assert.AreEqual(100D, CDec(Scalar("SELECT DEFAULT_AMOUNT FROM ITEM WHERE NAME = :p0", item)))
+    End Sub
+
+    <Test>
     Public Sub NonNumericAmountIsFlaggedAndNotSaved()
         Dim category = Unique("cat")
         NewCategory(category)

@@ -234,17 +234,14 @@ Public Class ImportTests
         Const Student = "INSERT INTO CUSTOMER (ID, ORGANIZE_ID, TITLE, FNAME, LNAME, STUDENT_NO, LEVEL_ID, SECTION_ID, TYPE, INPUTTYPE) VALUES (CUSTOMER_ID_SEQ.NEXTVAL, 7404, 'นาย', :p0, 'เดิม', :p1, 7, 7404, 1, 0)"
         Exec(Student, "คลิก", "IMP7404001")
         Exec(Student, "ค้นหา", "IMP7404002")
-        SearchAndPick(form, "IMP7404001")
-        form.txtKeyword.Text = "IMP7404002"
-        form.btnSearch.PerformClick()
-        form.txtFNAMEEdit.Text = "แก้ไข"
-        form.btnEdit.PerformClick()
-        Assert.AreEqual({"แก้ไข", "ค้นหา"}, Rows("SELECT FNAME FROM CUSTOMER WHERE STUDENT_NO LIKE 'IMP7404%' ORDER BY STUDENT_NO").Rows.Cast(Of DataRow)().Select(Function(r) r(0)).ToArray())
-
-        SearchAndPick(form, "IMP7404001")
-        form.txtKeyword.Text = "IMP7404002"
-        form.btnSearch.PerformClick()
-        form.btnDelete.PerformClick()
-        Assert.AreEqual({"IMP7404002"}, Rows("SELECT STUDENT_NO FROM CUSTOMER WHERE STUDENT_NO LIKE 'IMP7404%'").Rows.Cast(Of DataRow)().Select(Function(r) r(0)).ToArray())
+        ' The first student is clicked, then a new search shows only the second one.
+        For Each press In {form.btnEdit, form.btnDelete}
+            SearchAndPick(form, "IMP7404001")
+            form.txtKeyword.Text = "IMP7404002"
+            form.btnSearch.PerformClick()
+            form.txtFNAMEEdit.Text = "แก้ไข"
+            press.PerformClick()
+        Next
+        Assert.AreEqual({"IMP7404002", "ค้นหา"}, Rows("SELECT STUDENT_NO, FNAME FROM CUSTOMER WHERE STUDENT_NO LIKE 'IMP7404%'").Rows.Cast(Of DataRow)().Single().ItemArray)
     End Sub
 End Class

@@ -39,14 +39,7 @@ Public Class PaymentTests
         Dim key = Unique()
         Dim tid = MakeTemplate(key, 0, 0, 90D)
         Dim stored = MakeOutsider(key)
-        Dim main = Open(key, 111)
-        main.paymentMenu_4.PerformClick()
-        ZalviVo.My.Forms.frmPaymentTemplate.cbTemplate.SelectedValue = CDec(tid)
-        ZalviVo.My.Forms.frmPaymentTemplate.btnNext.PerformClick()
-
-        Dim payer = ZalviVo.My.Forms.frmPaymentTemplate_1
-        payer.txtKeyword.Text = key
-        payer.btnSearch.PerformClick()
+        Dim payer = SearchPayer(Open(key, 111), tid, key)
         ClickCell(payer.dgCustomer, 0, 1)
         Assert.AreEqual("หน่วยงาน" & key, payer.txtDesc2.Text)
         payer.btnNext.PerformClick()
@@ -62,13 +55,7 @@ Public Class PaymentTests
         Dim key = Unique()
         Dim tid = MakeTemplate(key, 0, 0, 90D)
         Exec("UPDATE CUSTOMER SET TITLE = NULL, DESC1 = NULL WHERE ID = :p0", MakeOutsider(key))
-        Dim main = Open(key, 121)
-        main.paymentMenu_4.PerformClick()
-        ZalviVo.My.Forms.frmPaymentTemplate.cbTemplate.SelectedValue = CDec(tid)
-        ZalviVo.My.Forms.frmPaymentTemplate.btnNext.PerformClick()
-        Dim payer = ZalviVo.My.Forms.frmPaymentTemplate_1
-        payer.txtKeyword.Text = key
-        payer.btnSearch.PerformClick()
+        Dim payer = SearchPayer(Open(key, 121), tid, key)
         ClickCell(payer.dgCustomer, 0, 1)
         Assert.AreEqual({"ชื่อ" & key, "", "หน่วยงาน" & key}, {payer.txtFNAME.Text, payer.txtCustomerID.Text, payer.txtDesc2.Text})
     End Sub
@@ -298,6 +285,17 @@ Public MustInherit Class PaymentTestBase
         payer.txtDesc3.Text = "ที่อยู่"
         payer.btnNext.PerformClick()
         Return ZalviVo.My.Forms.frmPaymentTemplate_2
+    End Function
+
+    ''' <summary>Template payment menu, the template, a search for key: the payer form.</summary>
+    Protected Shared Function SearchPayer(main As frmMain, tid As Integer, key As String) As frmPaymentTemplate_1
+        main.paymentMenu_4.PerformClick()
+        ZalviVo.My.Forms.frmPaymentTemplate.cbTemplate.SelectedValue = CDec(tid)
+        ZalviVo.My.Forms.frmPaymentTemplate.btnNext.PerformClick()
+        Dim payer = ZalviVo.My.Forms.frmPaymentTemplate_1
+        payer.txtKeyword.Text = key
+        payer.btnSearch.PerformClick()
+        Return payer
     End Function
 
     ''' <summary>Registration menu, the template, the student found by key: the credits form.</summary>

@@ -11,7 +11,6 @@ Public Class frmItemTemplate
         Dim sql As String
         Dim da As OracleDataAdapter
         Dim ds As DataSet
-        Dim e_msg As Exception
         Using conn As New OracleConnection(oradb)
             Try
                 conn.Open()
@@ -53,8 +52,7 @@ Public Class frmItemTemplate
                     Me.ItemValidInTemplate = "(" & ItemValidInTemplate.TrimEnd(",") & ")"
                 End If
             Catch ex As Exception
-                e_msg = ex
-                MessageBox.Show(e_msg.Message.ToString)
+                MessageBox.Show(ex.Message.ToString)
             End Try
         End Using
     End Sub
@@ -69,7 +67,6 @@ Public Class frmItemTemplate
         Dim sql As String
         Dim da As OracleDataAdapter
         Dim ds As DataSet
-        Dim e_msg As Exception
         Using conn As New OracleConnection(oradb)
             Try
                 conn.Open()
@@ -98,8 +95,7 @@ Public Class frmItemTemplate
                 End With
 
             Catch ex As Exception
-                e_msg = ex
-                MessageBox.Show(e_msg.Message.ToString)
+                MessageBox.Show(ex.Message.ToString)
             End Try
         End Using
     End Sub
@@ -109,7 +105,6 @@ Public Class frmItemTemplate
         Dim sql As String
         Dim da As OracleDataAdapter
         Dim ds As DataSet
-        Dim e_msg As Exception
         Using conn As New OracleConnection(oradb)
             Try
                 conn.Open()
@@ -140,8 +135,7 @@ Public Class frmItemTemplate
                     .ValueMember = "ID"
                 End With
             Catch ex As Exception
-                e_msg = ex
-                MessageBox.Show(e_msg.Message.ToString)
+                MessageBox.Show(ex.Message.ToString)
             End Try
         End Using
     End Sub
@@ -188,7 +182,6 @@ Public Class frmItemTemplate
             Exit Sub
         End If
         Dim Cmd As OracleCommand
-        Dim e_Msg As Exception
         Dim sql As String
         Dim bsql As New System.Text.StringBuilder
         Using conn As New OracleConnection(oradb)
@@ -209,8 +202,7 @@ Public Class frmItemTemplate
                     .ExecuteNonQuery()
                 End With
             Catch ex As Exception
-                e_Msg = ex
-                MessageBox.Show(e_Msg.Message.ToString)
+                MessageBox.Show(ex.Message.ToString)
             End Try
         End Using
         ' Both grids reload whether or not the insert succeeded, so they show the database's
@@ -227,7 +219,6 @@ Public Class frmItemTemplate
             Exit Sub
         End If
         Dim Cmd As OracleCommand
-        Dim e_Msg As Exception
         Dim sql As String
         Using conn As New OracleConnection(oradb)
             Try
@@ -245,8 +236,7 @@ Public Class frmItemTemplate
                     .ExecuteNonQuery()
                 End With
             Catch ex As Exception
-                e_Msg = ex
-                MessageBox.Show(e_Msg.Message.ToString)
+                MessageBox.Show(ex.Message.ToString)
             End Try
         End Using
         ' Both grids reload whether or not the delete succeeded, and in this order for the same

@@ -34,7 +34,6 @@ Public Class frmLogin
                 .Connection = oradb
                 oraRead = .ExecuteReader
             End With
-            Dim result As Integer = 0
             If oraRead.HasRows Then
                 boolResult = True
                 While oraRead.Read
@@ -173,7 +172,6 @@ Public Class frmLogin
             Dim stream As Stream = request.GetResponse.GetResponseStream
             Dim reader As New StreamReader(stream)
             Dim line As String = ""
-            Dim count As Integer = 0
             reader.ReadLine()
             reader.ReadLine()
             reader.ReadLine()

@@ -7,11 +7,8 @@ Public Class frmPaymentTemplate
         Dim da As OracleDataAdapter
         Dim ds As DataSet
         Dim cmdDB As OracleCommand
-        Dim ex As Exception
 
-        Dim dbstring As String
-        dbstring = config.oradb
-        db = New OracleConnection(dbstring)
+        db = New OracleConnection(config.oradb)
         Try
             db.Open()
             sql = "select ID, NAME from TEMPLATE"
@@ -32,7 +29,7 @@ Public Class frmPaymentTemplate
             End With
 
 
-        Catch ex
+        Catch ex As Exception
             MessageBox.Show(ex.Message.ToString)
         Finally
             db.Dispose()

@@ -242,13 +242,6 @@ Public Class frmUseraccountUniv
         End If
         Can_Edit = False
 
-        Dim role_id As Integer
-        If cbNewRole.SelectedText = "User" Then
-            role_id = 1
-        Else
-            role_id = 2
-        End If
-
         Dim cn As New OracleConnection(config.oradb)
 
         Try

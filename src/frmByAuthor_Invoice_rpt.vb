@@ -20,7 +20,7 @@ Public Class frmByAuthor_Invoice_rpt
         End Try
     End Sub
 
-    Private Sub frmByAuthor_rpt_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmByAuthor_Invoice_rpt_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Setting the picker to now raises ValueChanged, which loads today's report.
         dtSelectDate.Value = Date.Now
     End Sub

@@ -88,7 +88,7 @@ Public Class frmByCategoryItem_rpt
         End Try
     End Sub
 
-    Private Sub frmByCategory_rpt_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmByCategoryItem_rpt_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.dtStartDate.Value = Date.Now
         Me.dtEndDate.Value = Date.Now
         LoadDataCategory()

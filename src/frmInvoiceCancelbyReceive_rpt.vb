@@ -30,7 +30,7 @@ Public Class frmInvoiceCancelbyReceive_rpt
         LoadReport()
     End Sub
 
-    Private Sub frmInvoiceCancel_rpt_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmInvoiceCancelbyReceive_rpt_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Moving the picker off its designer value raises ValueChanged, which is the only path
         ' that loads the report; Load never calls LoadReport itself.
         dtSelectDate.Value = DateTime.Now

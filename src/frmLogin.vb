@@ -83,7 +83,7 @@ Public Class frmLogin
         Try
             Dim ip As String = "0.0.0.0"
             Dim host As IPHostEntry
-            Dim localIP As String
+            Dim strSQL As String
             Dim i As Integer
             host = Dns.GetHostEntry(String.Empty)
             For i = 0 To host.AddressList.Count - 1
@@ -93,17 +93,17 @@ Public Class frmLogin
             Next
             oradb.Open()
             Dim sql As New OracleCommand
-            localIP = "Insert into HISTORY (ID, LICENSE, IP, DATETIME, FULLNAME) "
-            localIP &= " Values(HISTORY_ID_SEQ.NEXTVAL"
-            localIP &= " , :license "
-            localIP &= " , :ip "
-            localIP &= " , sysdate"
-            localIP &= " , :fullname"
-            localIP &= " )"
+            strSQL = "Insert into HISTORY (ID, LICENSE, IP, DATETIME, FULLNAME) "
+            strSQL &= " Values(HISTORY_ID_SEQ.NEXTVAL"
+            strSQL &= " , :license "
+            strSQL &= " , :ip "
+            strSQL &= " , sysdate"
+            strSQL &= " , :fullname"
+            strSQL &= " )"
             With sql
                 .CommandType = CommandType.Text
                 .Connection = oradb
-                .CommandText = localIP
+                .CommandText = strSQL
                 .Parameters.Add(New OracleParameter("license", license))
                 .Parameters.Add(New OracleParameter("ip", ip))
                 .Parameters.Add(New OracleParameter("fullname", If(config.Author, String.Empty)))
@@ -161,7 +161,7 @@ Public Class frmLogin
             oradb.Dispose()
         End Try
     End Sub
-    Private Function verifyLDAP(ByVal username As String, ByVal password As String) As Integer
+    Private Function verifyLDAP(ByVal username As String, ByVal password As String) As Boolean
         Dim result As Boolean = False
         Dim sc As String = "YOUR_SERVICE_CODE"
         Dim url As String = My.Settings.verify_url & "?sc=" & sc

@@ -36,7 +36,7 @@ Module common
                 dr.Close()
             End If
         Catch ex As Exception
-            MessageBox.Show(ex.Message.ToString)
+            MessageBox.Show(ex.Message)
             check = True
         Finally
             DB.Dispose()

@@ -26,7 +26,7 @@ Public Class frmByAuthor_rpt
     End Sub
 
     Private Sub dtSelectDate_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dtSelectDate.ValueChanged
-        SelectDate = Convert.ToDateTime(dtSelectDate.Value)
+        SelectDate = dtSelectDate.Value
         LoadReport()
     End Sub
 End Class

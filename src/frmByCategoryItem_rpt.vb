@@ -35,7 +35,7 @@ Public Class frmByCategoryItem_rpt
                 .ValueMember = "ID"
             End With
         Catch ex As Exception
-            MessageBox.Show(ex.Message.ToString)
+            MessageBox.Show(ex.Message)
         Finally
             Conn.Dispose()
         End Try
@@ -61,7 +61,7 @@ Public Class frmByCategoryItem_rpt
                 .ValueMember = "ID"
             End With
         Catch ex As Exception
-            MessageBox.Show(ex.Message.ToString)
+            MessageBox.Show(ex.Message)
         Finally
             Conn.Dispose()
         End Try
@@ -107,8 +107,8 @@ Public Class frmByCategoryItem_rpt
             MessageBox.Show("ตรวจสอบช่วงวันที่ไม่ถูกต้อง", "Information", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1)
             Return
         End If
-        StartDate = Convert.ToDateTime(dtStartDate.Value)
-        EndDate = Convert.ToDateTime(dtEndDate.Value)
+        StartDate = dtStartDate.Value
+        EndDate = dtEndDate.Value
         Dim total_item_checked As Integer = 0
         For i As Integer = 0 To cbItem.Items.Count - 1
             If cbItem.GetItemChecked(i) Then

@@ -23,7 +23,7 @@ Public Class frmByCategoryStudent_rpt
                 .ValueMember = "ID"
             End With
         Catch ex As Exception
-            MessageBox.Show(ex.Message.ToString)
+            MessageBox.Show(ex.Message)
         Finally
             con.Dispose()
         End Try
@@ -63,8 +63,8 @@ Public Class frmByCategoryStudent_rpt
             MessageBox.Show("ตรวจสอบช่วงวันที่ไม่ถูกต้อง", "Information", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1)
             Exit Sub
         End If
-        Me.StartDate = Convert.ToDateTime(dtStartDate.Value)
-        Me.EndDate = Convert.ToDateTime(dtEndDate.Value)
+        Me.StartDate = dtStartDate.Value
+        Me.EndDate = dtEndDate.Value
 
         Dim ids As New List(Of Integer)
         For i As Integer = 0 To cbCategory.Items.Count - 1

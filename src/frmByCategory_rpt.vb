@@ -23,7 +23,7 @@ Public Class frmByCategory_rpt
                 .ValueMember = "ID"
             End With
         Catch ex As Exception
-            MessageBox.Show(ex.Message.ToString)
+            MessageBox.Show(ex.Message)
         Finally
             ' The filled DataSet stays bound after the connection closes, whether the query failed
             ' or not.
@@ -65,8 +65,8 @@ Public Class frmByCategory_rpt
             MessageBox.Show("ตรวจสอบช่วงวันที่ไม่ถูกต้อง", "Information", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1)
             Exit Sub
         Else
-            Me.StartDate = Convert.ToDateTime(dtStartDate.Value)
-            Me.EndDate = Convert.ToDateTime(dtEndDate.Value)
+            Me.StartDate = dtStartDate.Value
+            Me.EndDate = dtEndDate.Value
 
             Dim i As Integer, k As Integer = 0
             For i = 0 To cbCategory.Items.Count - 1

@@ -29,7 +29,7 @@ Public Class frmByItemStudent_rpt
             End With
 
         Catch ex As Exception
-            MessageBox.Show(ex.Message.ToString)
+            MessageBox.Show(ex.Message)
         Finally
             ' Dispose closes the connection whether or not the fill failed. After a failure the
             ' item list stays empty.
@@ -69,8 +69,8 @@ Public Class frmByItemStudent_rpt
         If dtStartDate.Value > dtEndDate.Value Then
             MessageBox.Show("ตรวจสอบช่วงวันที่ไม่ถูกต้อง", "Information", MessageBoxButtons.OK, MessageBoxIcon.Asterisk, MessageBoxDefaultButton.Button1)
         Else
-            StartDate = Convert.ToDateTime(dtStartDate.Value)
-            EndDate = Convert.ToDateTime(dtEndDate.Value)
+            StartDate = dtStartDate.Value
+            EndDate = dtEndDate.Value
             ' When no items are listed, SelectedValue is Nothing and item_id becomes 0.
             item_id = Me.cbItem.SelectedValue
             LoadReport()

@@ -26,7 +26,7 @@ Public Class frmByTemplate_rpt
     ''' Every date change reruns the report at once, since there is no OK button.
     ''' </summary>
     Private Sub dtSelectDate_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dtSelectDate.ValueChanged
-        SelectDate = Convert.ToDateTime(dtSelectDate.Value)
+        SelectDate = dtSelectDate.Value
         LoadReport()
     End Sub
 

@@ -36,7 +36,7 @@ Public Class frmCategory
                 ' must match the order of the placeholders in the SQL.
                 With AdoCmd
                     .Parameters.Add(":CAMPUS_ID", OracleDbType.Int32).Value = config.campus_id
-                    .Parameters.Add(":CATEGORY_NAME", OracleDbType.Varchar2).Value = txtCategoryNew.Text.Trim.ToString
+                    .Parameters.Add(":CATEGORY_NAME", OracleDbType.Varchar2).Value = txtCategoryNew.Text.Trim
                     .CommandType = CommandType.Text
                     .Connection = AdoCon
                     .CommandText = sqlstr
@@ -45,7 +45,7 @@ Public Class frmCategory
                 End With
                 MessageBox.Show("บันทึกข้อมูลเรียบร้อย", "Information", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1)
             Catch ex As Exception
-                MessageBox.Show(ex.Message.ToString)
+                MessageBox.Show(ex.Message)
             End Try
         End Using
         ' Reloads whether the insert succeeded or not.
@@ -95,7 +95,7 @@ Public Class frmCategory
             End With
 
         Catch ex As Exception
-            MessageBox.Show(ex.Message.ToString)
+            MessageBox.Show(ex.Message)
         Finally
             AdoCon.Dispose()
         End Try
@@ -138,7 +138,7 @@ Public Class frmCategory
                 ' Parameters are added in the same order as their placeholders: name, campus, ID.
                 With AdoCmd
                     .Parameters.Clear()
-                    .Parameters.Add(":CATEGORY_NAME", OracleDbType.Varchar2).Value = txtCategoryEdit.Text.Trim.ToString
+                    .Parameters.Add(":CATEGORY_NAME", OracleDbType.Varchar2).Value = txtCategoryEdit.Text.Trim
                     .Parameters.Add(":CAMPUS_ID", OracleDbType.Int32).Value = config.campus_id
                     .Parameters.Add(":CATEGORY_ID", OracleDbType.Int32).Value = txtCategoryEdit.Tag
                     .CommandType = CommandType.Text
@@ -149,7 +149,7 @@ Public Class frmCategory
                 End With
                 MessageBox.Show("บันทึกข้อมูลเรียบร้อย", "Information", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1)
             Catch ex As Exception
-                MessageBox.Show(ex.Message.ToString)
+                MessageBox.Show(ex.Message)
             End Try
         End Using
         Call LoadData()

@@ -55,7 +55,7 @@ Public Class frmChangePassword
             End If
 
         Catch ex As Exception
-            MessageBox.Show(ex.Message.ToString)
+            MessageBox.Show(ex.Message)
         Finally
             cn.Dispose()
         End Try

@@ -33,7 +33,7 @@ Public Class frmInsertStudent
             End With
           
         Catch ex As Exception
-            MessageBox.Show(ex.Message.ToString)
+            MessageBox.Show(ex.Message)
         Finally
             Con.Dispose()
         End Try
@@ -81,7 +81,7 @@ Public Class frmInsertStudent
                 Dr.Close()
             End If
         Catch ex As Exception
-            MessageBox.Show(ex.Message.ToString)
+            MessageBox.Show(ex.Message)
         Finally
             Con.Dispose()
         End Try
@@ -124,7 +124,7 @@ Public Class frmInsertStudent
             End With
             
         Catch ex As Exception
-            MessageBox.Show(ex.Message.ToString)
+            MessageBox.Show(ex.Message)
         Finally
             Con.Dispose()
         End Try
@@ -192,7 +192,7 @@ Public Class frmInsertStudent
             ' Clears the grid so no stale CurrentRow remains from before the insert.
             Call ClearEditSection()
         Catch ex As Exception
-            MessageBox.Show(ex.Message.ToString)
+            MessageBox.Show(ex.Message)
         Finally
             Con.Dispose()
         End Try
@@ -279,7 +279,7 @@ Public Class frmInsertStudent
                 .Columns(8).Visible = False
             End With
         Catch ex As Exception
-            MessageBox.Show(ex.Message.ToString)
+            MessageBox.Show(ex.Message)
         Finally
             Con.Dispose()
         End Try
@@ -386,7 +386,7 @@ Public Class frmInsertStudent
             End With
             MessageBox.Show("แก้ไขข้อมูลเรียบร้อย", "Information", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1)
         Catch ex As Exception
-            MessageBox.Show(ex.Message.ToString)
+            MessageBox.Show(ex.Message)
         Finally
             Con.Dispose()
         End Try
@@ -414,7 +414,7 @@ Public Class frmInsertStudent
             End With
             MessageBox.Show("ลบข้อมูลเรียบร้อย", "Information", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1)
         Catch ex As Exception
-            MessageBox.Show(ex.Message.ToString)
+            MessageBox.Show(ex.Message)
         Finally
             Con.Dispose()
         End Try

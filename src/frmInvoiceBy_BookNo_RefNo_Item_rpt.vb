@@ -28,7 +28,7 @@ Public Class frmInvoiceBy_BookNo_RefNo_Item_rpt
 
 
     Private Sub dtSelectDate_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dtSelectDate.ValueChanged
-        SelectDate = Convert.ToDateTime(dtSelectDate.Value)
+        SelectDate = dtSelectDate.Value
         LoadReport()
     End Sub
 End Class

@@ -28,7 +28,7 @@ Public Class frmInvoicePerDay_rpt
     End Sub
 
     Private Sub dtSelectDate_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dtSelectDate.ValueChanged
-        SelectDate = Convert.ToDateTime(dtSelectDate.Value)
+        SelectDate = dtSelectDate.Value
         LoadReport()
 
     End Sub

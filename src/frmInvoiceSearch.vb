@@ -54,7 +54,7 @@ Public Class frmInvoiceSearch
 
 
         Catch ex As Exception
-            MessageBox.Show(ex.Message.ToString)
+            MessageBox.Show(ex.Message)
         Finally
             cn.Dispose()
         End Try
@@ -165,7 +165,7 @@ Public Class frmInvoiceSearch
             Me.dgItem.DataSource = Nothing
             SelectRow = False
         Catch ex As Exception
-            MessageBox.Show(ex.Message.ToString)
+            MessageBox.Show(ex.Message)
         Finally
             cn.Dispose()
         End Try
@@ -242,7 +242,7 @@ Public Class frmInvoiceSearch
             End With
             MessageBox.Show("ยกเลิกใบเสร็จเรียบร้อย", "Information", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1)
         Catch ex As Exception
-            MessageBox.Show(ex.Message.ToString)
+            MessageBox.Show(ex.Message)
         Finally
             cn.Dispose()
         End Try

@@ -65,7 +65,7 @@ Public Class frmItem
             End With
 
         Catch ex As Exception
-            MessageBox.Show(ex.Message.ToString)
+            MessageBox.Show(ex.Message)
         Finally
             OraConnect.Dispose()
         End Try
@@ -108,7 +108,7 @@ Public Class frmItem
             End With
 
         Catch ex As Exception
-            MessageBox.Show(ex.Message.ToString)
+            MessageBox.Show(ex.Message)
         Finally
             OraConnect.Dispose()
         End Try
@@ -162,7 +162,7 @@ Public Class frmItem
                 With OraCmdInsert
                     .Parameters.Clear()
                     .Parameters.Add(":CATEGORY_ID", OracleDbType.Int32).Value = cbCategoryNew.SelectedValue
-                    .Parameters.Add(":ITEM_NAME", OracleDbType.Varchar2).Value = txtItemNew.Text.Trim.ToString
+                    .Parameters.Add(":ITEM_NAME", OracleDbType.Varchar2).Value = txtItemNew.Text.Trim
                     ' The amount is sent as Decimal, so "1500.50" is stored as 1500.5. Text that is
                     ' not a number makes CDec throw, and the Catch shows the message.
                     .Parameters.Add(":DEFAULT_AMOUNT", OracleDbType.Decimal).Value = CDec(txtAmountNew.Text)
@@ -176,7 +176,7 @@ Public Class frmItem
                 ' The inputs are cleared only after a save, so a failed insert keeps what was typed.
                 Clear_Input("INSERT")
             Catch ex As Exception
-                MessageBox.Show(ex.Message.ToString)
+                MessageBox.Show(ex.Message)
             Finally
                 .Dispose()
             End Try
@@ -237,7 +237,7 @@ Public Class frmItem
 
                 With OraCmdInsert
                     .Parameters.Clear()
-                    .Parameters.Add(":A", OracleDbType.Varchar2).Value = txtItemEdit.Text.Trim.ToString
+                    .Parameters.Add(":A", OracleDbType.Varchar2).Value = txtItemEdit.Text.Trim
                     .Parameters.Add(":B", OracleDbType.Decimal).Value = CDec(txtAmountEdit.Text)
                     .Parameters.Add(":C", OracleDbType.Int32).Value = CInt(cbCategoryEdit.SelectedValue)
                     .Parameters.Add(":D", OracleDbType.Int32).Value = CInt(txtItemEdit.Tag)
@@ -248,7 +248,7 @@ Public Class frmItem
                 End With
                 MessageBox.Show("แก้ไขข้อมูลเรียบร้อย", "Information", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1)
             Catch ex As Exception
-                MessageBox.Show(ex.Message.ToString)
+                MessageBox.Show(ex.Message)
             Finally
                 .Dispose()
             End Try

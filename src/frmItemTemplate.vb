@@ -52,7 +52,7 @@ Public Class frmItemTemplate
                     Me.ItemValidInTemplate = "(" & ItemValidInTemplate.TrimEnd(",") & ")"
                 End If
             Catch ex As Exception
-                MessageBox.Show(ex.Message.ToString)
+                MessageBox.Show(ex.Message)
             End Try
         End Using
     End Sub
@@ -95,7 +95,7 @@ Public Class frmItemTemplate
                 End With
 
             Catch ex As Exception
-                MessageBox.Show(ex.Message.ToString)
+                MessageBox.Show(ex.Message)
             End Try
         End Using
     End Sub
@@ -135,7 +135,7 @@ Public Class frmItemTemplate
                     .ValueMember = "ID"
                 End With
             Catch ex As Exception
-                MessageBox.Show(ex.Message.ToString)
+                MessageBox.Show(ex.Message)
             End Try
         End Using
     End Sub
@@ -202,7 +202,7 @@ Public Class frmItemTemplate
                     .ExecuteNonQuery()
                 End With
             Catch ex As Exception
-                MessageBox.Show(ex.Message.ToString)
+                MessageBox.Show(ex.Message)
             End Try
         End Using
         ' Both grids reload whether or not the insert succeeded, so they show the database's
@@ -236,7 +236,7 @@ Public Class frmItemTemplate
                     .ExecuteNonQuery()
                 End With
             Catch ex As Exception
-                MessageBox.Show(ex.Message.ToString)
+                MessageBox.Show(ex.Message)
             End Try
         End Using
         ' Both grids reload whether or not the delete succeeded, and in this order for the same

@@ -72,7 +72,7 @@ Public Class frmItemTemplateOrder
             Loop
             dr.Close()
         Catch ex As Exception
-            MessageBox.Show(ex.Message.ToString)
+            MessageBox.Show(ex.Message)
         Finally
             ' Disposing in Finally closes the connection even when the query fails.
             DB.Dispose()
@@ -106,7 +106,7 @@ Public Class frmItemTemplateOrder
             End With
 
         Catch ex As Exception
-            MessageBox.Show(ex.Message.ToString)
+            MessageBox.Show(ex.Message)
         Finally
             DB.Dispose()
         End Try
@@ -162,7 +162,7 @@ Public Class frmItemTemplateOrder
             ' Reached only when every row's update succeeded.
             MessageBox.Show("บันทึกข้อมูลเรียบร้อย", "Information", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1)
         Catch ex As Exception
-            MessageBox.Show(ex.Message.ToString)
+            MessageBox.Show(ex.Message)
         Finally
             DB.Dispose()
         End Try

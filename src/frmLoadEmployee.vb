@@ -96,7 +96,7 @@ Public Class frmLoadEmployee
             dr.Close()
             Return True
         Catch ex As Exception
-            MessageBox.Show(ex.Message.ToString)
+            MessageBox.Show(ex.Message)
         Finally
             conn1.Dispose()
             conn2.Dispose()
@@ -130,7 +130,7 @@ Public Class frmLoadEmployee
             cmdOra.ExecuteNonQuery()
             Return True
         Catch ex As Exception
-            MessageBox.Show(ex.Message.ToString)
+            MessageBox.Show(ex.Message)
         Finally
             conn.Dispose()
         End Try
@@ -150,7 +150,7 @@ Public Class frmLoadEmployee
             cmdOra.CommandType = Data.CommandType.Text
             cmdOra.ExecuteNonQuery()
         Catch ex As Exception
-            MessageBox.Show(ex.Message.ToString)
+            MessageBox.Show(ex.Message)
         Finally
             conn.Dispose()
         End Try

@@ -94,7 +94,7 @@ Public Class frmLoadStudent
         Catch ex As Exception
             ' The suffix tells which step failed, since every step reports through a bare message
             ' box.
-            MessageBox.Show(ex.Message.ToString & " CODE : Step 1")
+            MessageBox.Show(ex.Message & " CODE : Step 1")
         Finally
             conn1.Dispose()
             conn2.Dispose()
@@ -130,7 +130,7 @@ Public Class frmLoadStudent
             cmdOra.ExecuteNonQuery()
             Return True
         Catch ex As Exception
-            MessageBox.Show(ex.Message.ToString & " CODE : Step 2")
+            MessageBox.Show(ex.Message & " CODE : Step 2")
         Finally
             conn.Dispose()
         End Try
@@ -150,7 +150,7 @@ Public Class frmLoadStudent
             cmdOra.CommandType = Data.CommandType.Text
             cmdOra.ExecuteNonQuery()
         Catch ex As Exception
-            MessageBox.Show(ex.Message.ToString)
+            MessageBox.Show(ex.Message)
         Finally
             conn.Dispose()
         End Try
@@ -185,7 +185,7 @@ Public Class frmLoadStudent
                     .ValueMember = "ID"
                 End With
             Catch ex As Exception
-                MessageBox.Show(ex.Message.ToString)
+                MessageBox.Show(ex.Message)
             End Try
         End Using
     End Sub

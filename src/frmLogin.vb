@@ -45,7 +45,7 @@ Public Class frmLogin
                 oraRead.Close()
             End If
         Catch ex As Exception
-            MessageBox.Show(ex.Message.ToString)
+            MessageBox.Show(ex.Message)
         Finally
             oradb.Dispose()
         End Try
@@ -110,7 +110,7 @@ Public Class frmLogin
                 .ExecuteNonQuery()
             End With
         Catch ex As Exception
-            MessageBox.Show("History Log error : " & ex.Message.ToString)
+            MessageBox.Show("History Log error : " & ex.Message)
         Finally
             oradb.Dispose()
         End Try
@@ -156,7 +156,7 @@ Public Class frmLogin
             frmMain.tslblSemester.Text = oraRead(1)
             oraRead.Close()
         Catch ex As Exception
-            MessageBox.Show(ex.Message.ToString)
+            MessageBox.Show(ex.Message)
         Finally
             oradb.Dispose()
         End Try

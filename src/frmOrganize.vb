@@ -87,7 +87,7 @@ Public Class frmOrganize
             XrdB.Close()
             Return True
         Catch ex As Exception
-            MessageBox.Show(ex.Message.ToString)
+            MessageBox.Show(ex.Message)
         Finally
             Conn.Dispose()
             ConnTran.Dispose()
@@ -118,7 +118,7 @@ Public Class frmOrganize
             cmdDB.ExecuteNonQuery()
             Return True
         Catch ex As Exception
-            MessageBox.Show(ex.Message.ToString)
+            MessageBox.Show(ex.Message)
         Finally
             db.Dispose()
         End Try
@@ -137,7 +137,7 @@ Public Class frmOrganize
             cmdDB.CommandType = CommandType.Text
             cmdDB.ExecuteNonQuery()
         Catch ex As Exception
-            MessageBox.Show(ex.Message.ToString)
+            MessageBox.Show(ex.Message)
         Finally
             db.Dispose()
         End Try

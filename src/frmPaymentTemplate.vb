@@ -30,7 +30,7 @@ Public Class frmPaymentTemplate
 
 
         Catch ex As Exception
-            MessageBox.Show(ex.Message.ToString)
+            MessageBox.Show(ex.Message)
         Finally
             db.Dispose()
         End Try

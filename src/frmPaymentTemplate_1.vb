@@ -81,7 +81,7 @@ Public Class frmPaymentTemplate_1
             End With
 
         Catch ex As Exception
-            MessageBox.Show(ex.Message.ToString)
+            MessageBox.Show(ex.Message)
         Finally
             ora.Dispose()
         End Try

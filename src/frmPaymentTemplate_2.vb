@@ -46,7 +46,7 @@ Public Class frmPaymentTemplate_2
             End While
             dr.Close()
         Catch ex As Exception
-            MessageBox.Show(ex.Message.ToString)
+            MessageBox.Show(ex.Message)
         Finally
             cn.Dispose()
         End Try
@@ -180,7 +180,7 @@ Public Class frmPaymentTemplate_2
             trans.Commit()
         Catch ex As Exception
             If trans IsNot Nothing Then trans.Rollback()
-            MessageBox.Show(ex.Message.ToString)
+            MessageBox.Show(ex.Message)
         Finally
             cn.Dispose()
         End Try

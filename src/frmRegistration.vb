@@ -22,7 +22,7 @@ Public Class frmRegistration
                 .ValueMember = "ID"
             End With
         Catch ex As Exception
-            MessageBox.Show(ex.Message.ToString)
+            MessageBox.Show(ex.Message)
         Finally
             db.Dispose()
         End Try
@@ -71,7 +71,7 @@ Public Class frmRegistration
             End With
 
         Catch ex As Exception
-            MessageBox.Show(ex.Message.ToString)
+            MessageBox.Show(ex.Message)
         Finally
             ora.Dispose()
         End Try

@@ -111,7 +111,7 @@ Public Class frmRegistration_2
             reader.Close()
 
         Catch ex As Exception
-            MessageBox.Show(ex.Message.ToString)
+            MessageBox.Show(ex.Message)
         Finally
             conn.Dispose()
 
@@ -270,7 +270,7 @@ Public Class frmRegistration_2
             If trans IsNot Nothing Then
                 trans.Rollback()
             End If
-            MessageBox.Show(ex.Message.ToString)
+            MessageBox.Show(ex.Message)
         Finally
             conn.Dispose()
 

@@ -32,7 +32,7 @@ Public Class frmSemesterTemp
                 .ValueMember = "ID"
             End With
         Catch ex As Exception
-            MessageBox.Show(ex.Message.ToString)
+            MessageBox.Show(ex.Message)
         Finally
             cn.Dispose()
         End Try

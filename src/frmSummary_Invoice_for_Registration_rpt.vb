@@ -29,8 +29,8 @@ Public Class frmSummary_Invoice_for_Registration_rpt
         If dtStartDate.Value > dtEndDate.Value Then
             MessageBox.Show("ตรวจสอบช่วงวันที่ไม่ถูกต้อง", "Information", MessageBoxButtons.OK, MessageBoxIcon.Asterisk, MessageBoxDefaultButton.Button1)
         Else
-            StartDate = Convert.ToDateTime(dtStartDate.Value)
-            EndDate = Convert.ToDateTime(dtEndDate.Value)
+            StartDate = dtStartDate.Value
+            EndDate = dtEndDate.Value
             LoadReport()
         End If
     End Sub

@@ -1,4 +1,4 @@
-''' <summary>Job 4: the Import menu: majors, students by faculty, staff, and students one by one.</summary>
+''' <summary>The Import menu: majors, students by faculty, staff, and students one by one.</summary>
 Public Class ImportTests
     Inherits TestBase
 

@@ -1,4 +1,4 @@
-''' <summary>Job 1: logging in through frmLogin, as the program starts.</summary>
+''' <summary>Logging in through frmLogin, as the program starts.</summary>
 Public Class LoginTests
     Inherits TestBase
 

@@ -1,4 +1,4 @@
-''' <summary>Job 2: the main window's tool strip, password change, working semester, About and Exit.</summary>
+''' <summary>The main window's tool strip, password change, working semester, About and Exit.</summary>
 Public Class MainWindowTests
     Inherits TestBase
 

@@ -1,7 +1,7 @@
 Imports System.IO
 Imports System.Reflection
 
-''' <summary>Job 5: payments from frmMain's tool strip and menu, through to the printed receipt.</summary>
+''' <summary>Payments from frmMain's tool strip and menu, through to the printed receipt.</summary>
 Public Class PaymentTests
     Inherits PaymentTestBase
 

@@ -1,6 +1,6 @@
 Imports CrystalDecisions.CrystalReports.Engine
 
-''' <summary>Job 6: receipts in frmInvoiceSearch: search, items, cancel, reprint the detail, continuous print.</summary>
+''' <summary>Receipts in frmInvoiceSearch: search, items, cancel, reprint the detail, continuous print.</summary>
 Public Class ReceiptTests
     Inherits PaymentTestBase
 

@@ -2,7 +2,7 @@ Imports System.IO
 Imports CrystalDecisions.CrystalReports.Engine
 Imports CrystalDecisions.Windows.Forms
 
-''' <summary>Job 7: reports 1-12 from the Reports menu, each handing its parameters to its report;
+''' <summary>Reports 1-12 from the Reports menu, each handing its parameters to its report;
 ''' the receipt layouts by campus; every frmMain menu item opening its form.</summary>
 Public Class ReportTests
     Inherits TestBase

@@ -1,6 +1,6 @@
 Imports System.Reflection
 
-''' <summary>Job 3: the settings forms, opened from frmMain's Settings menu as an admin.</summary>
+''' <summary>The settings forms, opened from frmMain's Settings menu as an admin.</summary>
 Public Class SettingsTests
     Inherits TestBase
 
